@@ -1,0 +1,550 @@
+Imports System.ComponentModel
+Imports VistaDB.Provider
+Imports System.Threading
+Imports belnotec.BudgetSwift.Gui.Dialogs
+
+Namespace BudgetSwift.Startup
+
+    Partial Public Class BudgetSwift
+        Inherits System.Windows.Forms.Form
+
+        Private _rowSaveCallback As BudgetUpdatedHandler
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+        ''' <summary>
+        ''' Saves pending category changes, then reloads categories and report data from the
+        ''' database.
+        ''' </summary>
+        Public Sub BtnSaveCategoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            _isRefreshing = True
+            UpdateTransactionRow(DaCategory, CType(_categories, DataSet), StringResources.LookupString(-1892276243))
+            ' Set only after the save above, because UpdateTransactionRow does nothing while this
+            ' flag is true; here it stops any nested save while the tables are cleared and
+            ' refilled.
+            _refreshingCategories = True
+
+            ' Cleared before filling so rows no longer in the database do not remain.
+            _categories.Clear()
+            DaCategory.Fill(_categories, StringResources.LookupString(-1892276243))
+            _controlData.Clear()
+            DaReport.Fill(_controlData, StringResources.LookupString(-1892276230))
+            ChkApplyCategoryFilterCheckedChanged(Nothing, Nothing)
+
+            _isRefreshing = False
+            _refreshingCategories = False
+        End Sub
+
+        Public Sub UpdateTransactionRow(ByRef da As VistaDB.Provider.VistaDBDataAdapter, ByRef dsorig As System.Data.DataSet, ByVal tableName As String)
+            ' Re-entry guard: da.Update raises RowUpdated, whose handlers can reach this method
+            ' again, and such a nested call returns at once.
+            Static _isLayoutPending As Boolean
+            Dim rs As Data.DataRowState
+            If _isLayoutPending Then Exit Sub
+            _isLayoutPending = True
+
+            If dsorig.HasChanges And Not _refreshingCategories Then
+                Dim row As DataRow = Nothing
+                Dim changeTable As DataTable = Nothing
+
+                Dim newrowdeleted As Boolean = False
+                ' The update runs against a copy; afterwards the caller's reference, passed ByRef,
+                ' is replaced with that copy.
+                Dim ds As DataSet = dsorig.Copy
+                Try
+                    If VistaConnection.State <> ConnectionState.Open Then
+                        VistaConnection.Open()
+                    End If
+                    Console.WriteLine("update transation row...")
+                    changeTable = ds.Tables(tableName).GetChanges()
+
+                    ' For these two tables every changed row that is not deleted gets the current
+                    ' user id before saving; rs ends with the state of the last row in the loop.
+                    If tableName = StringResources.LookupString(-1892276243) Or tableName = StringResources.LookupString(-1892276713) Then
+                        For Each row In changeTable.Rows
+                            'sets user id...could sometimes be missed with certian actions
+                            If Not row.RowState = DataRowState.Deleted Then
+                                row(StringResources.LookupString(-1892276669)) = m_userid
+                            Else
+                                newrowdeleted = True
+                            End If
+                            rs = row.RowState
+
+                        Next
+                    Else
+                        ' For any other table only the first changed row's state is reported.
+                        rs = changeTable.Rows(0).RowState
+                    End If
+
+                    da.Update(changeTable)
+                    dsorig = ds.Copy
+                    ' The state is captured before Update because Update accepts the changes and
+                    ' leaves every row Unchanged; the callback gets the state the rows had before
+                    ' saving.
+                    If _rowSaveCallback IsNot Nothing Then _rowSaveCallback.Invoke(rs)
+                Catch ex As DBConcurrencyException
+                    dsorig = ds.Copy
+                    If _rowSaveCallback IsNot Nothing Then _rowSaveCallback.Invoke(rs)
+                Catch ex As InvalidOperationException
+                    dsorig = ds.Copy
+                    If _rowSaveCallback IsNot Nothing Then _rowSaveCallback.Invoke(rs)
+                Catch ex As Exception
+                    MessageBox.Show("Excecption!" & ex.Message)
+                End Try
+            End If
+            ' Every exception is caught above, so this line runs on every path and the guard is
+            ' released.
+            _isLayoutPending = False
+
+        End Sub
+
+        ''' <summary>
+        ''' For an insert, the new identity is read back into the row's key column and the whole
+        ''' table is reloaded from the database.
+        ''' </summary>
+        Public Sub DaBudgetItemRowUpdated(ByVal sender As Object, ByVal e As VistaDBRowUpdatedEventArgs)
+            RefreshBudgetAfterUpdate(sender, e)
+            Dim id As Integer = 0
+            Dim selectLast As New SqlClient.SqlCommand("SELECT @@IDENTITY FROM BUDGET_ITEM", DbConnection)
+
+            If e.StatementType = StatementType.Insert Then
+                id = selectLast.ExecuteScalar
+                e.Row.Item(StringResources.LookupString(-1892276332)) = id
+                _budgetItemData.GetBudgetItemTable().Clear()
+                DaBudgetItem.Fill(_budgetItemData.GetBudgetItemTable())
+            End If
+        End Sub
+
+        ' when updating a cell in the budget item datagridview control
+        Public Sub DgvBudgetItemCellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+            ' Commits to the bound table only when the grid holds uncommitted edits, so leaving an
+            ' unchanged cell raises no row change.
+            If BudgetItemGrid.IsCurrentRowDirty Then
+                BindingContext(Me.BudgetItemGrid.DataSource).EndCurrentEdit()
+            End If
+        End Sub
+
+        'process the budgetitem item after it has changed
+        Public Sub DgvBudgetItemCellValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            ' Setting CurrentCell.Value and calling EndCurrentEdit raise this event again; the
+            ' static flag turns that nested call away.
+            Static _isClosing As Boolean
+
+            Dim rowchanged As Boolean = False
+
+            ' Stops RefreshBudgetAfterUpdate from reloading budget items while this edit is
+            ' committed. A nested call that exits early leaves it set, and the outer call clears
+            ' it below.
+            m_SavingBudgetItem = True
+            ' Check box and calendar cells are committed as soon as they change, not when the cell
+            ' loses focus: the edited value is copied in and the row is pushed to the table.
+            If BudgetItemGrid.CurrentCell.GetType.Equals(New DataGridViewCheckBoxCell().GetType) Or BudgetItemGrid.CurrentCell.GetType.Equals(New CalendarCell().GetType) Then
+                If _isClosing Then Exit Sub
+                _isClosing = True
+                rowchanged = True
+
+                BudgetItemGrid.CurrentCell.Value = BudgetItemGrid.CurrentCell.EditedFormattedValue
+
+                BindingContext(BudgetItemGrid.DataSource).EndCurrentEdit()
+                _isClosing = False
+            ElseIf BudgetItemGrid.CurrentCell.GetType.Equals(New DataGridViewComboBoxCell().GetType) Then
+                Dim cell As DataGridViewComboBoxCell = BudgetItemGrid.CurrentCell
+                Dim dr As DataRow = Nothing
+                If _isClosing Then Exit Sub
+                _isClosing = True
+                rowchanged = True
+
+                For Each dr In _periodTypeData.GetTables()(0).Rows
+                    If dr.Item(StringResources.LookupString(-1892278161)) = BudgetItemGrid.CurrentCell.EditedFormattedValue Then
+                        BudgetItemGrid.CurrentCell.Value = dr.Item(StringResources.LookupString(-1892276332))
+                        Exit For
+                    End If
+                Next
+
+                BindingContext(BudgetItemGrid.DataSource).EndCurrentEdit()
+                _isClosing = False
+            End If
+            m_SavingBudgetItem = False
+            ' Runs after the flag is cleared, with Nothing for both arguments.
+            If rowchanged Then BudgetItem_RowChanged(Nothing, Nothing)
+        End Sub
+
+        Public Sub DaAllRowUpdated(ByVal sender As Object, ByVal e As VistaDBRowUpdatedEventArgs)
+            RefreshBudgetAfterUpdate(sender, e)
+        End Sub
+
+        ' when the database data adapter updates the row, the trigger in the database makes changes which affect the rest of the database. This section updates all the other rows
+        Public Sub DaPeriodTypeRowUpdated(ByVal sender As Object, ByVal e As VistaDBRowUpdatedEventArgs)
+            RefreshBudgetAfterUpdate(sender, e)
+        End Sub
+
+        ''' <summary>
+        ''' Reloads budget items after any adapter writes a row, except while totals are being
+        ''' updated or a budget item edit is being committed.
+        ''' </summary>
+        Private Sub RefreshBudgetAfterUpdate(ByVal sender As Object, ByVal e As VistaDBRowUpdatedEventArgs)
+            If Not m_UpdatingTotals And Not m_SavingBudgetItem Then
+                Console.WriteLine("main app events")
+                UpdateBudgetItems()
+            End If
+        End Sub
+
+        Private Sub SaveCategoryOnRowDeleted(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
+            If Not m_UpdatingTotals And Not m_SavingBudgetItem And Not m_UpdatingTotals Then
+                BtnSaveCategoryClick(Nothing, Nothing)
+            End If
+        End Sub
+
+#Region "New Sub Main for setting single instance"
+        ''' <summary>
+        ''' Windows Forms needs a single-threaded apartment on the UI thread.
+        ''' </summary>
+        <STAThread()> _
+        Public Shared Sub Main(ByVal args() As String)
+            Dim l_domain As AppDomain = AppDomain.CurrentDomain
+
+            LaunchTime = Now()
+            Dim isnewInstance As Boolean
+            ' Named mutex, owned by this process only if it was created here; isnewInstance is
+            ' False when another process already holds the name.
+            Dim instance As New Threading.Mutex(True, "140475A2-E0BF-4dc4-A2A0-3AA21D46E1D0", isnewInstance)
+
+            If isnewInstance = False Then
+                MessageBox.Show("Another instance is toggling wait for it to finish before running another instance!")
+                Environment.Exit(1)
+            End If
+            Try
+                Application.Run(New BudgetSwift())
+            Catch ex As Exception
+                MessageBox.Show("could not start application " & ex.Message)
+            End Try
+            ' Keeps the mutex reachable until Application.Run returns; otherwise it could be
+            ' collected while the form is open and a second copy could start.
+            GC.KeepAlive(instance)
+        End Sub
+
+        Public Shared Sub MyAssemblyLoadEventHandler(ByVal sender As Object, ByVal args As AssemblyLoadEventArgs)
+            SplashScreen.SetStatus("Loading :" & args.LoadedAssembly.FullName)
+        End Sub
+#End Region
+
+
+        Private Sub InitializeMainForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+            FormStyling.ApplyFlatStyleToForm(Me)
+            _reportTab.BackColor = SystemColors.ControlLight
+            _categoryTab.BackColor = SystemColors.ControlLight
+            _chartTab.BackColor = SystemColors.ControlLight
+            _budgetItemsTabPage.BackColor = SystemColors.ControlLight
+
+            ' Every filter below uses m_userid, so it must hold the user's id once this dialog
+            ' returns.
+            Dim l_login As New Login
+            l_login.m_Parent = Me
+
+            Dim l_rslt As DialogResult = l_login.ShowDialog
+            ' Cancelling the login ends the process before anything is loaded.
+            If l_rslt = DialogResult.Cancel Then
+                System.Environment.Exit(1)
+            End If
+
+            Dim l_loading As New Loading
+            l_loading.Show()
+            l_loading.Refresh()
+
+            AddAdapterParameters(l_loading)
+
+            _filterText = 0
+            MainStatusBar.Text = StringResources.LookupString(-1892278030)
+            RecalculateTotals()
+            l_loading.Close()
+            l_loading = Nothing
+
+            ' With an empty grid a callout points at _anchorButton; CloseNotice runs first so only
+            ' one callout exists at a time. Losing focus or changing tab closes it.
+            If BudgetItemGrid.RowCount = 0 Then
+                CloseNotice()
+                _budgetState = New Callout(Me, _anchorButton, "Add New Budget to start")
+                _budgetState.Show()
+            End If
+        End Sub
+        ''' <summary>
+        ''' Does nothing when no callout is shown.
+        ''' </summary>
+        Private Sub CloseNotice()
+            If _budgetState IsNot Nothing Then
+                _budgetState.Close()
+                _budgetState = Nothing
+            End If
+
+        End Sub
+        ''' <summary>
+        ''' Must run only once, because AddRange appends and a second call would add every parameter
+        ''' again.
+        ''' </summary>
+        Private Sub AddAdapterParameters(ByRef l_loading As Loading)
+            ' Delete and update parameters bind the key to DataRowVersion.Original, so the row is
+            ' found by the key it had when loaded even after the current value was edited.
+            AuditDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+            AuditInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
+                              New VistaDBParameter(StringResources.LookupString(-1892277931), VistaDB.VistaDBType.NVarChar, 200, StringResources.LookupString(-1892277982)), _
+                              New VistaDBParameter(StringResources.LookupString(-1892277968), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274633)), _
+                              New VistaDBParameter(StringResources.LookupString(-1892278013), VistaDB.VistaDBType.Money, 0, StringResources.LookupString(-1892276479)), _
+                              New VistaDBParameter(StringResources.LookupString(-1892277998), VistaDB.VistaDBType.DateTime, 8, StringResources.LookupString(-1892274669))})
+            AuditUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277931), VistaDB.VistaDBType.NVarChar, 200, StringResources.LookupString(-1892277982)), _
+                             New VistaDBParameter(StringResources.LookupString(-1892277968), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274633)), _
+                               New VistaDBParameter(StringResources.LookupString(-1892278013), VistaDB.VistaDBType.Money, 0, StringResources.LookupString(-1892276479)), _
+                               New VistaDBParameter(StringResources.LookupString(-1892277998), VistaDB.VistaDBType.DateTime, 8, StringResources.LookupString(-1892274669)), _
+                               New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+
+            PeriodTypeDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+
+            PeriodTypeInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
+                             New VistaDBParameter(StringResources.LookupString(-1892277786), VistaDB.VistaDBType.VarChar, 200, StringResources.LookupString(-1892278161))})
+
+            PeriodTypeUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277786), VistaDB.VistaDBType.VarChar, 200, StringResources.LookupString(-1892278161)), _
+                             New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+
+            BudgetItemDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277771), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+
+            BudgetItemInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892276669)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277818), VistaDB.VistaDBType.VarChar, 50, StringResources.LookupString(-1892274548)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277842), VistaDB.VistaDBType.Text, Integer.MaxValue, StringResources.LookupString(-1892276642)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277833), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892276243)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277881), VistaDB.VistaDBType.Decimal, 9, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276700), DataRowVersion.Current, Nothing), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277649), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274519)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277685), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274481)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277676), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892277728)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277699), VistaDB.VistaDBType.Bit, 1, StringResources.LookupString(-1892276723)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277749), VistaDB.VistaDBType.DateTime, 8, StringResources.LookupString(-1892274460)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277739), VistaDB.VistaDBType.Bit, 1, StringResources.LookupString(-1892276712)), _
+                          New VistaDBParameter(StringResources.LookupString(-1892277533), VistaDB.VistaDBType.Bit, 1, StringResources.LookupString(-1892277520))})
+
+            BudgetItemUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276332)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277818), VistaDB.VistaDBType.NChar, 0, StringResources.LookupString(-1892274548)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277842), VistaDB.VistaDBType.Text, 0, StringResources.LookupString(-1892276642)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277833), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276243)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277881), VistaDB.VistaDBType.Decimal, 0, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276700), DataRowVersion.Current, Nothing), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277649), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892274519)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277685), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892274481)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277676), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892277728)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277699), VistaDB.VistaDBType.Bit, 0, StringResources.LookupString(-1892276723)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277749), VistaDB.VistaDBType.DateTime, 0, StringResources.LookupString(-1892274460)), _
+                         New VistaDBParameter(StringResources.LookupString(-1892277739), VistaDB.VistaDBType.Bit, 0, StringResources.LookupString(-1892276712)), _
+                          New VistaDBParameter(StringResources.LookupString(-1892277533), VistaDB.VistaDBType.Bit, 0, StringResources.LookupString(-1892277520))})
+
+            ' OverwriteChanges makes Fill replace both the current and original values of rows
+            ' with matching keys, so a refill after a save picks up what the database now holds
+            ' and drops local edits.
+            DaBudgetItem.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaPeriodUser.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaAudit.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+
+            DaCategory.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaReportAudit.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaReport.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaAuditCategory.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            DaPeriodType.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+
+            DaPeriodUser.Fill(_userSettings.GetUserSpecificTable())
+            ' The table holds every user's rows; the view shows only this user's.
+            _userSettings.GetUserSpecificTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
+
+            BudgetItemGrid.AllowUserToDeleteRows = False
+
+            ' With no settings row for this user, the preferences dialog repeats until the
+            ' filtered view holds a row; Cancel ends the process.
+            If _userSettings.GetUserSpecificTable().DefaultView.Count = 0 Then
+                l_loading.Close()
+
+                MessageBox.Show(StringResources.LookupString(-1892277554))
+
+                While _userSettings.GetUserSpecificTable().DefaultView.ToTable.Rows.Count = 0
+                    Dim l_dlgprefs As New UserPreferences
+                    l_dlgprefs.m_Parent = Me
+
+                    Dim l_rslt As DialogResult = l_dlgprefs.ShowDialog()
+                    If l_rslt = DialogResult.Cancel Then
+                        System.Environment.Exit(1)
+                    End If
+                    If _userSettings.GetUserSpecificTable().DefaultView.ToTable.Rows.Count = 0 Then
+                        System.Windows.Forms.MessageBox.Show(StringResources.LookupString(-1892277383))
+                    End If
+                End While
+                ' Reloads so the row has the values stored in the database.
+                _userSettings.Clear()
+                DaPeriodUser.Fill(_userSettings.GetUserSpecificTable())
+                _userSettings.GetUserSpecificTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
+            End If
+            ' Rows(0) exists here: either the view was not empty, or the loop above ran until it
+            ' held a row.
+            If Not IsDBNull(_userSettings.GetUserSpecificTable().DefaultView.ToTable.Rows(0).Item(StringResources.LookupString(-1892277308))) Then
+                _notesTextBox.Text = _userSettings.GetUserSpecificTable().DefaultView.ToTable.Rows(0).Item(StringResources.LookupString(-1892277308))
+            Else
+                _notesTextBox.Text = String.Empty
+            End If
+            If VistaConnection.State <> ConnectionState.Open Then
+                VistaConnection.Open()
+            End If
+
+            DaPeriodType.Fill(_periodTypeData.GetPeriodTypeTable())
+            _budgetItemData.GetBudgetItemTable().DefaultView.AllowDelete = True
+            ' The grid shows no new-row line, but rows can still be edited and deleted.
+            _budgetItemData.GetBudgetItemTable().DefaultView.AllowNew = False
+            _budgetItemData.GetBudgetItemTable().DefaultView.AllowEdit = True
+
+            _budgetItemData.GetBudgetItemTable().PaymentDateColumn().ReadOnly = False
+            _budgetItemData.GetBudgetItemTable().IncludeInTotalColumn().ReadOnly = False
+
+            _budgetItemBindingManager = MyBase.BindingContext(_budgetItemData.GetBudgetItemTable())
+            _categoryBindingManager = MyBase.BindingContext(_categories.GetCategoryTable())
+
+            ' The user id is written into the command text in place of the parameter. The text
+            ' must contain exactly "PeriodID = @Period" or Replace changes nothing. The new
+            ' command does not carry over the old command's parameters.
+            DaBudgetItem.SelectCommand = New VistaDBCommand(DaBudgetItem.SelectCommand.CommandText.Replace("PeriodID = @Period", "PeriodID = " & m_userid), VistaConnection)
+            DaBudgetItem.Fill(_budgetItemData, StringResources.LookupString(-1892276713))
+
+            UpdateBudgetItems()
+
+            DaCategory.Fill(_budgetItemData, StringResources.LookupString(-1892276243))
+            _budgetItemData.GetCategoryTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
+
+            DaReport.Fill(_controlData, StringResources.LookupString(-1892276230))
+
+            DaCategory.Fill(_categories, StringResources.LookupString(-1892276243))
+            _categories.GetTableCollection()(0).DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
+
+            If Not _chkNonActiveFilter.Checked Then
+                Session.BudgetFilter(String.Empty)
+                _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = Session.BudgetItemFilter()
+                BudgetItemGrid.Refresh()
+            End If
+
+            ' Handlers are attached only after all the initial fills, so loading does not set off
+            ' the row-updated and row-changed handlers.
+            AddHandler BudgetItemGrid.CellEndEdit, AddressOf DgvBudgetItemCellEndEdit
+            AddHandler BudgetItemGrid.RowsRemoved, AddressOf DgvBudgetItemRowsRemoved
+            ' This event fires as soon as a cell becomes dirty, before it loses focus, which lets
+            ' the immediate commit above take place.
+            AddHandler BudgetItemGrid.CurrentCellDirtyStateChanged, AddressOf DgvBudgetItemCellValueChanged
+
+            AddHandler _categoryGrid.UserDeletedRow, AddressOf SaveCategoryOnRowDeleted
+            AddHandler BudgetItemGrid.DataError, AddressOf ShowCellDataError
+
+            AddHandler _helpLink.LinkClicked, AddressOf OpenLink
+            AddHandler _linkSupport.LinkClicked, AddressOf OpenLink
+            AddHandler _linkHelp.LinkClicked, AddressOf OpenLink
+
+            AddHandler _mainTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
+            AddHandler _reportTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
+
+            AddHandler Help_Topics.Click, AddressOf ShowGeneralHelp
+            AddHandler _btnReset.Click, AddressOf ShowCategoryHelp
+            AddHandler _btnClose.Click, AddressOf ShowBudgetHelp
+            AddHandler _btnCalendar.Click, AddressOf ShowPieChart
+
+            AddHandler DaAudit.RowUpdated, AddressOf DaAllRowUpdated
+            AddHandler DaBudgetItem.RowUpdated, AddressOf DaBudgetItemRowUpdated
+            AddHandler DaPeriodType.RowUpdated, AddressOf DaPeriodTypeRowUpdated
+
+            AddHandler _categories.GetCategoryTable().RowChanged, AddressOf CategoryRowChanged
+            AddHandler _budgetItemData.GetBudgetItemTable().BudgetItemRowChanged, AddressOf BudgetItem_RowChanged
+
+            AddHandler Me.LostFocus, AddressOf HandleLostFocus
+            BuildItemGridColumns()
+        End Sub
+        Private Sub HandleLostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            CloseNotice()
+        End Sub
+        Private Sub ShowGeneralHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            Help.ShowHelp(Me, StringResources.LookupString(-1892274916), HelpNavigator.TopicId, StringResources.LookupString(-1892277323))
+        End Sub
+        Private Sub ShowPieChart(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            Dim pieChart As New PieChart
+            pieChart.m_Parent = Me
+            pieChart.ShowDialog()
+        End Sub
+        Private Sub ShowBudgetHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            Help.ShowHelp(Me, StringResources.LookupString(-1892274916), HelpNavigator.TopicId, StringResources.LookupString(-1892277361))
+        End Sub
+        Private Sub ShowCategoryHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            Help.ShowHelp(Me, StringResources.LookupString(-1892274916), HelpNavigator.TopicId, StringResources.LookupString(-1892277351))
+        End Sub
+
+#Region "Error Handling Code"
+        ''' <summary>
+        ''' Handling DataError replaces the grid's default error dialog; each listed column gets its
+        ''' own message and any other column shows the exception text.
+        ''' </summary>
+        Private Sub ShowCellDataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+            Dim strColName As String = BudgetItemGrid.Columns(e.ColumnIndex).Name
+
+            If strColName = StringResources.LookupString(-1892274548) Then
+                MessageBox.Show("The Value field accepts numeric numbers only")
+            ElseIf strColName = StringResources.LookupString(-1892276723) Then
+                MessageBox.Show(StringResources.LookupString(-1892271044))
+            ElseIf strColName = StringResources.LookupString(-1892276712) Then
+                MessageBox.Show(StringResources.LookupString(-1892270900))
+            ElseIf strColName = StringResources.LookupString(-1892270948) Then
+                MessageBox.Show(StringResources.LookupString(-1892270750))
+            ElseIf strColName = StringResources.LookupString(-1892276642) Then
+                MessageBox.Show(StringResources.LookupString(-1892270836))
+            ElseIf strColName = StringResources.LookupString(-1892270634) Then
+                MessageBox.Show(StringResources.LookupString(-1892270663))
+            ElseIf strColName = StringResources.LookupString(-1892274481) Then
+                MessageBox.Show(StringResources.LookupString(-1892270516))
+            ElseIf strColName = StringResources.LookupString(-1892270358) Then
+                MessageBox.Show(StringResources.LookupString(-1892270350))
+            Else
+                MessageBox.Show(e.Exception.Message)
+            End If
+
+        End Sub
+#End Region
+        Private Sub OnTabSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            CloseNotice()
+        End Sub
+
+#Region "Extra Links"
+
+        ''' <summary>
+        ''' All three links open the same target.
+        ''' </summary>
+        Private Sub OpenLink(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+            Process.Start(StringResources.LookupString(-1892270434))
+        End Sub
+
+        Private Sub ExitApplication(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            Environment.Exit(1)
+        End Sub
+
+#End Region
+
+#Region "Common Tasks"
+
+        Private Sub ShowFatalError(ByVal s As String)
+            FinishStartup(True)
+
+            MessageBox.Show(s, "Retry Update", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+        End Sub
+#End Region
+
+#Region "Tab Switching"
+        Public Sub TabControl1SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+
+            ' Late-bound: sender must expose SelectedIndex, otherwise the call fails at run time.
+            If sender.selectedIndex = 0 Then
+                Exit Sub
+            End If
+
+        End Sub
+
+        Public Sub TabControl2SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            _budgetItemData.HasChanges()
+        End Sub
+#End Region
+    End Class
+End Namespace

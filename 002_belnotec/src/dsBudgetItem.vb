@@ -1,0 +1,2 @@
+Partial Class dsBudgetItem
+End Class
