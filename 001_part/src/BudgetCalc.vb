@@ -119,10 +119,8 @@ Public Class BudgetCalc
         Return suppdate
     End Function
     Public Shared Function GetLastDayofMonth(ByVal datetocheck As Date) As Integer
-        ' The string is built day first, so it reads as the first of the next month only where the
-        ' current culture parses day/month/year. One day earlier then gives, for example, 30 for
-        ' any date in April.
-        Dim i As Integer = Day(DateAdd(DateInterval.Day, -1, Convert.ToDateTime("01/" & Month(DateAdd(DateInterval.Month, 1, datetocheck)) & "/" & Year(DateAdd(DateInterval.Month, 1, datetocheck)))))
+        ' One day before the first of the next month gives, for example, 30 for any date in April.
+        Dim i As Integer = Day(DateAdd(DateInterval.Day, -1, DateSerial(Year(DateAdd(DateInterval.Month, 1, datetocheck)), Month(DateAdd(DateInterval.Month, 1, datetocheck)), 1)))
         Return i
     End Function
     Public Shared Function GetLastMileStone(ByVal suppliedLastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentFrequency As Integer, ByVal todaydate As Date, ByVal ptype As Integer) As VistaDB.VistaDBTypes.VistaDBDateTime
