@@ -71,7 +71,7 @@ Partial Public Class BudgetCalendar
     ' Get the last day of the current month
     Dim getLastDate As Integer = BudgetCalc.GetLastDayofMonth(dtRef)
     ' Loop Thru the Budgets
-    For Each rwView As DataRowView In m_Parent.pDsAll1.tblBudgets.DefaultView
+    For Each rwView As DataRowView In m_Parent.pDsAll1.GetPeriodicTransactionTable().DefaultView
       Dim dtBudget As DateTime = New DateTime(Year(dtRef), Month(dtRef), getLastDate)
       Try
         Do
@@ -88,7 +88,7 @@ Partial Public Class BudgetCalendar
             End If
             ' Append a newline char if needed
             If DateArr(DayNumber).Text <> String.Empty Then
-              DateArr(DayNumber).Text &= Byte.Parse("10").ToString
+              DateArr(DayNumber).Text &= vbLf
             End If
 
             ' Add the Actual Descr to the Calendar's Day
@@ -122,6 +122,25 @@ Partial Public Class BudgetCalendar
     For lastd = 0 To LastDate - 1
       Me.mcEZ.RemoveDateInfo(New DateTime(Year(prevMonth), Month(prevMonth), lastd + 1))
     Next lastd
+  End Sub
+
+  ''' <summary>
+  ''' Replaces the previous month's date items with the budgets due in the active month
+  ''' </summary>
+  Private Sub BtnMonthLoad()
+    ClearMonthDates()
+    Dim dtRef As New DateTime(mcEZ.ActiveMonth.Year, mcEZ.ActiveMonth.Month, 1)
+    Dim dates(BudgetCalc.GetLastDayofMonth(dtRef) - 1) As Pabo.Calendar.DateItem
+    FillDatesWithBudgets(dates, dtRef)
+    Dim items As New List(Of Pabo.Calendar.DateItem)
+    For i As Integer = 0 To dates.Length - 1
+      If dates(i) IsNot Nothing Then
+        dates(i).Date = dtRef.AddDays(i)
+        items.Add(dates(i))
+      End If
+    Next
+    mcEZ.AddDateInfo(items.ToArray)
+    prevMonth = dtRef
   End Sub
 
 #End Region

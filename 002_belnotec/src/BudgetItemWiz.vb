@@ -15,19 +15,19 @@ Partial Public Class BudgetItemWiz
     End Sub
 
     ''' <summary>
-    ''' One handler for all three Main choices. Only Main and the page whose name contains the
-    ''' chosen name stay enabled. If none is checked, toEnable stays empty and InStr with an empty
+    ''' One handler for all three Main choices. Only Main and the pages whose names contain the
+    ''' chosen part stay enabled. If none is checked, toEnable stays empty and InStr with an empty
     ''' search string returns 1, so every page is enabled.
     ''' </summary>
     Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged, RadioButton3.CheckedChanged
         Me.WizardControl.EnableNextButton = Crownwood.Magic.Controls.Status.Yes
         Dim toEnable As String = String.Empty
         If Me.RadioButton1.Checked = True Then
-            toEnable = "splan60"
+            toEnable = "bill"
         ElseIf Me.RadioButton2.Checked = True Then
             toEnable = "billsplan0"
         ElseIf Me.RadioButton3.Checked = True Then
-            toEnable = "billsplan10"
+            toEnable = "splan"
 
         End If
 
@@ -53,19 +53,15 @@ Partial Public Class BudgetItemWiz
         Me.WizardControl.ShowHelpButton = Crownwood.Magic.Controls.Status.Yes
 
 
-        ' Dispatch is by substring of the page name, so a renamed page falls through to
-        ' ProcessMain. "billsplan0" does not occur inside "billsplan10", so these tests don't
-        ' overlap.
-        If InStr(wp.Name, "splan60") Then
-            ProcessSplan60(wp, wc)
-        ElseIf InStr(wp.Name, "billsplan0") Then
-            ProcessBillsPlan0(wp, wc)
-        ElseIf InStr(wp.Name, "billsplan10") Then
-            ProcessBillsPlan10(wp, wc)
-        Else
+        ' Past Main, the Main choice picks the handler for the pages of its path.
+        If wp.Name = "Main" Then
             ProcessMain(wp, wc)
-
-
+        ElseIf RadioButton1.Checked Then
+            ProcessSplan60(wp, wc)
+        ElseIf RadioButton2.Checked Then
+            ProcessBillsPlan0(wp, wc)
+        ElseIf RadioButton3.Checked Then
+            ProcessBillsPlan10(wp, wc)
         End If
 
     End Sub
@@ -226,49 +222,46 @@ Partial Public Class BudgetItemWiz
 
     Private Sub WriteDayToDand()
         Try
-            ' The value round-trips through a formatted string and an implicit conversion back to
-            ' Date; text that won't convert throws into the Catch before any row is built.
-            txtPreviousIssueDate.Value = Format(txtPreviousIssueDate.Value, "short")
             Console.WriteLine("Writing Day to Day Document Root")
 
             ' The row joins the table only at Rows.Add, so a conversion error in the assignments
             ' below leaves the table untouched.
-            Dim newRow As DataRow = m_parent.pDsBudgetItem1.ts.NewRow
-            newRow("user_id") = m_parent.m_userid
+            Dim newRow As DataRow = m_parent.pDsBudgetItem1.GetBudgetItemTable().NewRow
+            newRow("UserID") = m_parent.m_userid
 
 
-            newRow("short_description") = txtShortDescription.Text
-            newRow("long_description") = txtLongDescription.Text
+            newRow("ShortDescription") = txtShortDescription.Text
+            newRow("LongDescription") = txtLongDescription.Text
 
 
             ' Text is stored as typed; the column's type decides the conversion, and text it can't
             ' take throws here.
-            newRow("maxAmount") = txtMaxAmount.Text
+            newRow("InstalmentAmount") = txtMaxAmount.Text
 
 
-            newRow("PaymentInterval") = txtPaymentInterval.Text
+            newRow("InstalmentFrequency") = txtPaymentInterval.Text
 
-            newRow("PreviousIssueDate") = txtPreviousIssueDate.Value
+            newRow("LastInstalmentDate") = txtPreviousIssueDate.Value.Date
 
             If RadioButton5.Checked = True Then
 
-                newRow("billCategory") = DateInterval.Day
+                newRow("InstalmentPeriodType") = DateInterval.Day
             Else
-                newRow("billCategory") = DateInterval.Month
+                newRow("InstalmentPeriodType") = DateInterval.Month
             End If
 
 
-            newRow("showAmount") = True
+            newRow("Active") = True
 
-            newRow("IsGoal") = True
+            newRow("Recurs") = True
 
 
             ' If Rows.Add or the update throws, the reset below is skipped and the flag stays
             ' True; after an update failure the added row also stays in the table.
             m_parent.m_SavingBudgetItem = True
-            m_parent.pDsBudgetItem1.ts.Rows.Add(newRow)
+            m_parent.pDsBudgetItem1.GetBudgetItemTable().Rows.Add(newRow)
 
-            m_parent.UpdateTransactionRow(m_parent.pDaBudgetItem, m_parent.pDsBudgetItem1, "/tblBudgetItem")
+            m_parent.UpdateTransactionRow(m_parent.pDaBudgetItem, m_parent.pDsBudgetItem1, "BudgetItem")
 
             m_parent.m_SavingBudgetItem = False
             ' On any error the message is shown and the dialog stays open, so Finish can be
@@ -299,41 +292,34 @@ Partial Public Class BudgetItemWiz
 
     Private Sub WriteGoalToGoal()
         Try
-            Dim newRow As DataRow = m_parent.pDsBudgetItem1.ts.NewRow
-            newRow("user_id") = m_parent.m_userid
+            Dim newRow As DataRow = m_parent.pDsBudgetItem1.GetBudgetItemTable().NewRow
+            newRow("UserID") = m_parent.m_userid
 
 
-            newRow("short_description") = txtShortDescription.Text
-            newRow("long_description") = txtLongDescription.Text
+            newRow("ShortDescription") = txtShortDescription.Text
+            newRow("LongDescription") = txtLongDescription.Text
 
 
-            newRow("maxAmount") = txtMaxAmount.Text
+            newRow("InstalmentAmount") = txtMaxAmount.Text
 
-            dtGoal.Value = Format(dtGoal.Value, "short")
-            Dim goal As Date = dtGoal.Value
+            ' Whole days from today to the goal date; a goal already past gives a negative interval.
+            newRow("InstalmentFrequency") = DateDiff(DateInterval.Day, Today, dtGoal.Value.Date)
 
-            ' DateDiff by day counts whole elapsed days and drops the remainder: a goal 14.9 days
-            ' ahead gives 14, and a goal already past gives a negative interval.
-            Dim previousIssueDate As Integer = DateDiff(DateInterval.Day, Now, goal)
+            ' Start is today and the period is Day, so start plus the frequency lands on the goal.
+            newRow("LastInstalmentDate") = Today
 
-            newRow("PaymentInterval") = previousIssueDate
-
-            ' Start is today and billCategory is Day, so start plus PaymentInterval days lands on
-            ' or just before the goal date.
-            newRow("PreviousIssueDate") = Format(Now, "short")
-
-            newRow("billCategory") = DateInterval.Day
+            newRow("InstalmentPeriodType") = DateInterval.Day
 
 
-            newRow("showAmount") = True
+            newRow("Active") = True
 
-            newRow("IsGoal") = False
+            newRow("Recurs") = False
 
 
             m_parent.m_SavingBudgetItem = True
-            m_parent.pDsBudgetItem1.ts.Rows.Add(newRow)
+            m_parent.pDsBudgetItem1.GetBudgetItemTable().Rows.Add(newRow)
 
-            m_parent.UpdateTransactionRow(m_parent.pDaBudgetItem, m_parent.pDsBudgetItem1, "/tblBudgetItem")
+            m_parent.UpdateTransactionRow(m_parent.pDaBudgetItem, m_parent.pDsBudgetItem1, "BudgetItem")
 
             m_parent.m_SavingBudgetItem = False
             Me.Close()

@@ -5,7 +5,7 @@ Partial Public NotInheritable Class CategorySelectForm
     Private m_dsBudgetItem As System.Data.DataSet = Nothing
     Private m_dsCategory As System.Data.DataSet = Nothing
     Private m_dsControl As System.Data.DataSet = Nothing
-    Private m_MessageDialog As MessageDialog
+    Private m_MessageDialog As Callout
     Private m_BudgetItemSelect As String = String.Empty
     Private m_Loading As Boolean = True
 
@@ -50,6 +50,69 @@ Partial Public NotInheritable Class CategorySelectForm
         Me.RefreshCategories(Nothing, Nothing)
 
         AddHandler Me._okButton.Click, AddressOf OkButton_Click
+    End Sub
+
+    ' Fills the user's categories through the owner's category adapter and binds both lists; the
+    ' category list shows the same column as the control list.
+    Private Sub LoadCategories()
+        Me.m_dsCategory.Tables(0).BeginLoadData()
+        Me.Budget.pDaCategoryManage.Fill(Me.m_dsCategory.Tables(0))
+        Me.m_dsCategory.Tables(0).EndLoadData()
+        Me.lstCondition1.DataSource = Me.m_dsCategory.Tables(0).DefaultView
+        Me.lstCondition1.DisplayMember = Me.lstOutputField.DisplayMember
+        Me.lstCondition1.ValueMember = Utilities.COLNAME_CATEGORY_ID
+        ' The budget items are added unbound, so selecting several does not move a binding position.
+        For Each item As DataRowView In Me.m_dsBudgetItem.Tables(0).DefaultView
+            Me.lstField.Items.Add(item)
+        Next
+        Me.lstField.DisplayMember = CType(Me.m_dsBudgetItem, dsBudgetItem).GetBudgetItemTable().ShortDescriptionColumn.ColumnName
+        AddHandler Me.lstCondition1.SelectedIndexChanged, AddressOf RefreshCategories
+        AddHandler Me.lstField.SelectedIndexChanged, AddressOf BudgetItemSelectionChanged
+    End Sub
+
+    ' Shows the selected category's control rows and selects the budget items that belong to it.
+    Private Sub RefreshCategories(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.lstCondition1.SelectedValue Is Nothing Then Return
+        Me.m_Loading = True
+        Dim categoryId As Integer = CInt(Me.lstCondition1.SelectedValue)
+        Me.m_dsControl.Tables(0).DefaultView.RowFilter = Utilities.COLNAME_CATEGORY_ID & " = " & categoryId
+        For i As Integer = 0 To Me.lstField.Items.Count - 1
+            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
+            Me.lstField.SetSelected(i, Not item.IsCategoryNull() AndAlso item.Category = categoryId)
+        Next
+        Me.m_Loading = False
+    End Sub
+
+    ' A selected budget item is put in the selected category; one taken out of the selection loses it.
+    Private Sub BudgetItemSelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If Me.m_Loading Then Return
+        Dim categoryId As Integer = CInt(Me.lstCondition1.SelectedValue)
+        For i As Integer = 0 To Me.lstField.Items.Count - 1
+            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
+            If Me.lstField.GetSelected(i) Then
+                If item.IsCategoryNull() OrElse item.Category <> categoryId Then item.Category = categoryId
+            ElseIf Not item.IsCategoryNull() AndAlso item.Category = categoryId Then
+                item.SetCategoryNull()
+            End If
+        Next
+    End Sub
+
+    Private Sub SelectAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectAll.Click, btnDeSelectAll.Click
+        For i As Integer = 0 To Me.lstField.Items.Count - 1
+            Me.lstField.SetSelected(i, sender Is Me.btnSelectAll)
+        Next
+    End Sub
+
+    ' Saves the changed budget items through the owner's budget item adapter.
+    Private Sub OkButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Budget.UpdateTransactionRow(Me.Budget.pDaBudgetItem, Me.m_dsBudgetItem, Me.m_dsBudgetItem.Tables(0).TableName)
+        Me.Close()
+    End Sub
+
+    ' Lowers the owner's flag that the constructor raised.
+    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+        Me.Budget.m_UpdatingTotals = False
+        MyBase.OnFormClosed(e)
     End Sub
 
 End Class

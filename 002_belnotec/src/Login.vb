@@ -31,7 +31,7 @@ Public Class Login
         Dim vdbconnection As VistaDB.Provider.VistaDBConnection
         Dim vdbCMD As New VistaDB.Provider.VistaDBCommand
 
-        vdbconnection = m_Parent.dbConnection()
+        vdbconnection = m_Parent.DbConnection
 
         Dim lleid As Integer
         Me.Refresh()
@@ -133,7 +133,7 @@ Public Class Login
 
             Dim cryptCom As New TripleDesCipher
             Dim vdbCMD As New VistaDB.Provider.VistaDBCommand
-            Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.dbConnection()
+            Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.DbConnection
             Dim vdbParameter As New VistaDB.Provider.VistaDBParameter("@Password", cryptCom.Encrypt(Me.txtPassword.Text))
             Dim vdbUserParameter As New VistaDB.Provider.VistaDBParameter("@UserName", Me.txtUserName.Text)
             Dim i As Integer
@@ -204,7 +204,7 @@ Public Class Login
             'Add Name to user file
             Dim cryptCom As New TripleDesCipher
             Dim vdbCMD As New VistaDB.Provider.VistaDBCommand
-            Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.dbConnection()
+            Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.DbConnection
             Dim vdbParameter As New VistaDB.Provider.VistaDBParameter("@Password", cryptCom.Encrypt(Me.txtPassword.Text))
             Dim vdbUserParameter As New VistaDB.Provider.VistaDBParameter("@UserName", Me.txtUserName.Text)
             Dim i As Integer
@@ -263,7 +263,7 @@ Public Class Login
 
         Dim cryptCom As New TripleDesCipher
         Dim vdbCMD As New VistaDB.Provider.VistaDBCommand
-        Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.dbConnection()
+        Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.DbConnection
         Dim vdbParameter As New VistaDB.Provider.VistaDBParameter("@Password", cryptCom.Encrypt(Me.txtPassword.Text))
         Dim vdbUserParameter As New VistaDB.Provider.VistaDBParameter("@UserName", Me.txtUserName.Text)
         Dim i As Integer

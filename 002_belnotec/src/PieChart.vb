@@ -10,9 +10,15 @@ Public Class PieChart
 
         'Add any initialization after the InitializeComponent() call
 
-        'Set Some Data Vars
-
         m_ZoomMgr = New RadialChart
+        AddHandler Load, AddressOf PieChartLoad
+        AddHandler picChart.MouseMove, AddressOf PicChartMouseMove
+        AddHandler btnSavePic_.Click, AddressOf BtnSavePicClick
+    End Sub
+
+    ' m_Parent is set by the opener after New, so the data is read when the form loads.
+    Private Sub PieChartLoad(ByVal sender As Object, ByVal e As EventArgs)
+        'Set Some Data Vars
         m_Parent.m_UpdatingTotals = True
 
         Me.m_strSQL = m_Parent.pDaBudgetItem.SelectCommand.CommandText
@@ -24,13 +30,34 @@ Public Class PieChart
         Me.m_dsBudgetItemTemp.Tables(0).BeginLoadData()
         m_Parent.pDaBudgetItem.Fill(Me.m_dsBudgetItemTemp.Tables(0))
         Me.m_dsBudgetItemTemp.Tables(0).EndLoadData()
+        m_Parent.m_UpdatingTotals = False
         'Set up Filters
-        Me.m_dsBudgetItemTemp.Tables(0).DefaultView.RowFilter = "BudgetItemType <> -1 AND BudgetUserID = " & m_Parent.m_userid & ""
-
+        Me.m_dsBudgetItemTemp.Tables(0).DefaultView.RowFilter = "IsNull(Type, 0) <> -1 AND UserID = " & m_Parent.m_userid & ""
+        m_UpdatePieChart(m_strSQL)
     End Sub
 
     Private Sub m_UpdatePieChart(ByVal strSQL As String)
         Me.m_ZoomMgr.Reset()
+        For Each rwView As DataRowView In Me.m_dsBudgetItemTemp.Tables(0).DefaultView
+            ' RadialChart reads each value as whole-number text.
+            Me.m_ZoomMgr.AddEntry(CStr(rwView("ShortDescription")), CLng(rwView("InstalmentAmount")).ToString)
+        Next
+        Me.m_ZoomMgr.Render(picChart)
+    End Sub
+
+    Private Sub PicChartMouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
+        ' While a button is held the picture keeps the mouse, so the point can lie outside it.
+        If picChart.ClientRectangle.Contains(e.Location) Then m_ZoomMgr.UpdateHover(e.X, e.Y, picChart)
+    End Sub
+
+    Private Sub BtnSavePicClick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dlg As New SaveFileDialog
+        dlg.Filter = "PNG (*.png)|*.png"
+        If dlg.ShowDialog(Me) = DialogResult.OK Then SavePicture(dlg.FileName)
+    End Sub
+
+    Friend Sub SavePicture(ByVal fileName As String)
+        picChart.Image.Save(fileName, Imaging.ImageFormat.Png)
     End Sub
 
 End Class

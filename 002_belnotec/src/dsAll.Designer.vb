@@ -320,6 +320,135 @@ Partial Public NotInheritable Class dsAll
             Return New PeriodicTransactionDataTable
         End Function
 
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property BudgetIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBudgetID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UserIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUserID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ShortDescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnShortDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property LongDescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLongDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property InstalmentAmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property InstalmentFrequencyColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentFrequency
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ActiveColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnActive
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DeletedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDeleted
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property RecursColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRecurs
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property InstalmentPeriodTypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentPeriodType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnBudgetID = MyBase.Columns("BudgetID")
+            Me.columnUserID = MyBase.Columns("UserID")
+            Me.columnShortDescription = MyBase.Columns("ShortDescription")
+            Me.columnLongDescription = MyBase.Columns("LongDescription")
+            Me.columnInstalmentAmount = MyBase.Columns("InstalmentAmount")
+            Me.columnInstalmentFrequency = MyBase.Columns("InstalmentFrequency")
+            Me.columnType = MyBase.Columns("Type")
+            Me.columnActive = MyBase.Columns("Active")
+            Me.columnDeleted = MyBase.Columns("Deleted")
+            Me.columnAmount = MyBase.Columns("Amount")
+            Me.columnRecurs = MyBase.Columns("Recurs")
+            Me.columnInstalmentPeriodType = MyBase.Columns("InstalmentPeriodType")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnBudgetID = New Global.System.Data.DataColumn("BudgetID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBudgetID)
+            Me.columnUserID = New Global.System.Data.DataColumn("UserID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUserID)
+            Me.columnShortDescription = New Global.System.Data.DataColumn("ShortDescription", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnShortDescription)
+            Me.columnLongDescription = New Global.System.Data.DataColumn("LongDescription", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLongDescription)
+            Me.columnInstalmentAmount = New Global.System.Data.DataColumn("InstalmentAmount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentAmount)
+            Me.columnInstalmentFrequency = New Global.System.Data.DataColumn("InstalmentFrequency", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentFrequency)
+            Me.columnType = New Global.System.Data.DataColumn("Type", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnType)
+            Me.columnActive = New Global.System.Data.DataColumn("Active", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnActive)
+            Me.columnDeleted = New Global.System.Data.DataColumn("Deleted", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDeleted)
+            Me.columnAmount = New Global.System.Data.DataColumn("Amount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAmount)
+            Me.columnRecurs = New Global.System.Data.DataColumn("Recurs", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRecurs)
+            Me.columnInstalmentPeriodType = New Global.System.Data.DataColumn("InstalmentPeriodType", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentPeriodType)
+            Me.columnUserID.AllowDBNull = False
+        End Sub
+
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             Return New PeriodicTransactionRow(builder)

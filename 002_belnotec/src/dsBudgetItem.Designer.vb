@@ -355,6 +355,36 @@ Partial Public NotInheritable Class dsBudgetItem
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnType = MyBase.Columns("Type")
+            Me.columnDescription = MyBase.Columns("Description")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnType = New Global.System.Data.DataColumn("Type", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnType)
+            Me.columnDescription = New Global.System.Data.DataColumn("Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDescription)
+            Me.columnType.AllowDBNull = False
+            Me.columnDescription.AllowDBNull = False
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             Return New TransactionTypeRow(builder)
         End Function
@@ -496,6 +526,172 @@ Partial Public NotInheritable Class dsBudgetItem
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property UserIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUserID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property ShortDescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnShortDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property LongDescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLongDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property InstalmentAmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property InstalmentPeriodTypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentPeriodType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property InstalmentFrequencyColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInstalmentFrequency
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property ActiveColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnActive
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property LastInstalmentDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLastInstalmentDate
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property AmountRequiredColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAmountRequired
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property RecursColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRecurs
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property DeletedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDeleted
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property CategoryColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCategory
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property PaydayContributionAmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPaydayContributionAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnID = MyBase.Columns("ID")
+            Me.columnUserID = MyBase.Columns("UserID")
+            Me.columnShortDescription = MyBase.Columns("ShortDescription")
+            Me.columnLongDescription = MyBase.Columns("LongDescription")
+            Me.columnInstalmentAmount = MyBase.Columns("InstalmentAmount")
+            Me.columnInstalmentPeriodType = MyBase.Columns("InstalmentPeriodType")
+            Me.columnInstalmentFrequency = MyBase.Columns("InstalmentFrequency")
+            Me.columnType = MyBase.Columns("Type")
+            Me.columnActive = MyBase.Columns("Active")
+            Me.columnLastInstalmentDate = MyBase.Columns("LastInstalmentDate")
+            Me.columnAmountRequired = MyBase.Columns("AmountRequired")
+            Me.columnRecurs = MyBase.Columns("Recurs")
+            Me.columnDeleted = MyBase.Columns("Deleted")
+            Me.columnCategory = MyBase.Columns("Category")
+            Me.columnPaydayContributionAmount = MyBase.Columns("PaydayContributionAmount")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnID = New Global.System.Data.DataColumn("ID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID)
+            Me.columnUserID = New Global.System.Data.DataColumn("UserID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUserID)
+            Me.columnShortDescription = New Global.System.Data.DataColumn("ShortDescription", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnShortDescription)
+            Me.columnLongDescription = New Global.System.Data.DataColumn("LongDescription", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLongDescription)
+            Me.columnInstalmentAmount = New Global.System.Data.DataColumn("InstalmentAmount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentAmount)
+            Me.columnInstalmentPeriodType = New Global.System.Data.DataColumn("InstalmentPeriodType", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentPeriodType)
+            Me.columnInstalmentFrequency = New Global.System.Data.DataColumn("InstalmentFrequency", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInstalmentFrequency)
+            Me.columnType = New Global.System.Data.DataColumn("Type", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnType)
+            Me.columnActive = New Global.System.Data.DataColumn("Active", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnActive)
+            Me.columnLastInstalmentDate = New Global.System.Data.DataColumn("LastInstalmentDate", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLastInstalmentDate)
+            Me.columnAmountRequired = New Global.System.Data.DataColumn("AmountRequired", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAmountRequired)
+            Me.columnRecurs = New Global.System.Data.DataColumn("Recurs", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRecurs)
+            Me.columnDeleted = New Global.System.Data.DataColumn("Deleted", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDeleted)
+            Me.columnCategory = New Global.System.Data.DataColumn("Category", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCategory)
+            Me.columnPaydayContributionAmount = New Global.System.Data.DataColumn("PaydayContributionAmount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPaydayContributionAmount)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, True))
+            Me.columnID.AutoIncrement = True
+            Me.columnID.AllowDBNull = False
+            Me.columnShortDescription.AllowDBNull = False
+            Me.columnLongDescription.AllowDBNull = False
+            Me.columnInstalmentAmount.AllowDBNull = False
+            Me.columnInstalmentFrequency.AllowDBNull = False
+            Me.columnActive.AllowDBNull = False
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             Return New BudgetItemRow(builder)
         End Function
@@ -611,6 +807,44 @@ Partial Public NotInheritable Class dsBudgetItem
         Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
             Return New CategoryDataTable()
         End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property idColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnid
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property UserIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUserID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property DESCRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCR
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnid = MyBase.Columns("id")
+            Me.columnUserID = MyBase.Columns("UserID")
+            Me.columnDESCR = MyBase.Columns("DESCR")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnid = New Global.System.Data.DataColumn("id", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnid)
+            Me.columnUserID = New Global.System.Data.DataColumn("UserID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUserID)
+            Me.columnDESCR = New Global.System.Data.DataColumn("DESCR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCR)
+        End Sub
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -356,6 +356,47 @@ Partial Public NotInheritable Class dsPeriodType
         End Function
 
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property IDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property DESCRColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCR
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property SEQ_NUMBERColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSEQ_NUMBER
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnID = MyBase.Columns("ID")
+            Me.columnDESCR = MyBase.Columns("DESCR")
+            Me.columnSEQ_NUMBER = MyBase.Columns("SEQ_NUMBER")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnID = New Global.System.Data.DataColumn("ID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnID)
+            Me.columnDESCR = New Global.System.Data.DataColumn("DESCR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCR)
+            Me.columnSEQ_NUMBER = New Global.System.Data.DataColumn("SEQ_NUMBER", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSEQ_NUMBER)
+            Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnID}, True))
+            Me.columnID.AutoIncrement = True
+            Me.columnID.AllowDBNull = False
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
             ' Every row this table creates is a PeriodTypeRow, which is what makes the casts in
             ' the event handlers below hold.

@@ -327,6 +327,158 @@ Partial Public NotInheritable Class dsTransactionLog
         Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
             Return New TransactionLogDataTable
         End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TransactionTimeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTransactionTime
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property BudgetItemIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBudgetItemID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TypeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnType
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayingAccountIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayingAccountID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property BillerCodeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBillerCode
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ReferenceNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnReferenceNumber
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayerNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayerName
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayeeDescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayeeDescription
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayeeAccountOwnerColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayeeAccountOwner
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayeeBSBNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayeeBSBNumber
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property PayeeAccountNumberColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPayeeAccountNumber
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property ReceivingAccountIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnReceivingAccountID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property AmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property TransactionSuccessColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTransactionSuccess
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnTransactionTime = MyBase.Columns("TransactionTime")
+            Me.columnBudgetItemID = MyBase.Columns("BudgetItemID")
+            Me.columnType = MyBase.Columns("Type")
+            Me.columnPayingAccountID = MyBase.Columns("PayingAccountID")
+            Me.columnBillerCode = MyBase.Columns("BillerCode")
+            Me.columnReferenceNumber = MyBase.Columns("ReferenceNumber")
+            Me.columnPayerName = MyBase.Columns("PayerName")
+            Me.columnPayeeDescription = MyBase.Columns("PayeeDescription")
+            Me.columnPayeeAccountOwner = MyBase.Columns("PayeeAccountOwner")
+            Me.columnPayeeBSBNumber = MyBase.Columns("PayeeBSBNumber")
+            Me.columnPayeeAccountNumber = MyBase.Columns("PayeeAccountNumber")
+            Me.columnReceivingAccountID = MyBase.Columns("ReceivingAccountID")
+            Me.columnAmount = MyBase.Columns("Amount")
+            Me.columnTransactionSuccess = MyBase.Columns("TransactionSuccess")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnTransactionTime = New Global.System.Data.DataColumn("TransactionTime", GetType(Byte()), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTransactionTime)
+            Me.columnBudgetItemID = New Global.System.Data.DataColumn("BudgetItemID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBudgetItemID)
+            Me.columnType = New Global.System.Data.DataColumn("Type", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnType)
+            Me.columnPayingAccountID = New Global.System.Data.DataColumn("PayingAccountID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayingAccountID)
+            Me.columnBillerCode = New Global.System.Data.DataColumn("BillerCode", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBillerCode)
+            Me.columnReferenceNumber = New Global.System.Data.DataColumn("ReferenceNumber", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnReferenceNumber)
+            Me.columnPayerName = New Global.System.Data.DataColumn("PayerName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayerName)
+            Me.columnPayeeDescription = New Global.System.Data.DataColumn("PayeeDescription", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayeeDescription)
+            Me.columnPayeeAccountOwner = New Global.System.Data.DataColumn("PayeeAccountOwner", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayeeAccountOwner)
+            Me.columnPayeeBSBNumber = New Global.System.Data.DataColumn("PayeeBSBNumber", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayeeBSBNumber)
+            Me.columnPayeeAccountNumber = New Global.System.Data.DataColumn("PayeeAccountNumber", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPayeeAccountNumber)
+            Me.columnReceivingAccountID = New Global.System.Data.DataColumn("ReceivingAccountID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnReceivingAccountID)
+            Me.columnAmount = New Global.System.Data.DataColumn("Amount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAmount)
+            Me.columnTransactionSuccess = New Global.System.Data.DataColumn("TransactionSuccess", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTransactionSuccess)
+            Me.columnBudgetItemID.AllowDBNull = false
+            Me.columnType.AllowDBNull = false
+            Me.columnPayingAccountID.AllowDBNull = false
+            Me.columnTransactionSuccess.AllowDBNull = false
+        End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow

@@ -46,10 +46,14 @@ Namespace Provider
 
         ' Opens the file named by Data Source; Open Mode is not passed on, SQLite locks the file itself.
         Public Overrides Sub Open()
-            Dim builder As New DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+            Dim builder As New DbConnectionStringBuilder
             Dim file As Object = Nothing
+            Try
+                builder.ConnectionString = ConnectionString
+            Catch ex As ArgumentException
+            End Try
             If Not builder.TryGetValue("Data Source", file) OrElse CStr(file).Trim() = String.Empty Then
-                Throw New InvalidOperationException("VistaDBConnection: the connection string names no Data Source.")
+                Throw New InvalidOperationException("VistaDBConnection: the connection string """ & ConnectionString & """ names no Data Source.")
             End If
             _connection = New SqliteConnection(New SqliteConnectionStringBuilder With {.DataSource = CStr(file).Replace("\"c, IO.Path.DirectorySeparatorChar)}.ToString())
             _connection.Open()

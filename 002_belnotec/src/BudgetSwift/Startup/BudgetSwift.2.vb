@@ -12,6 +12,282 @@ Namespace BudgetSwift.Startup
 
 #Region " Windows Form Designer generated code "
 
+        Private Sub InitializeComponent()
+            Me._components = New System.ComponentModel.Container()
+            Me.MainStatusBar = New System.Windows.Forms.StatusBar()
+            Me.StatusPanelLeft = New System.Windows.Forms.StatusBarPanel()
+            Me._statusPanelTotal = New System.Windows.Forms.StatusBarPanel()
+            Me._statusPanelSpent = New System.Windows.Forms.StatusBarPanel()
+            Me._mainSplitter = New System.Windows.Forms.SplitContainer()
+            Me._grpFilters = New System.Windows.Forms.GroupBox()
+            Me._categoryFilterList = New System.Windows.Forms.CheckedListBox()
+            Me._applyCategoryFilterCheckBox = New System.Windows.Forms.CheckBox()
+            Me._chkNonActiveFilter = New System.Windows.Forms.CheckBox()
+            Me._btnManageCategories = New Wildgrape.Aqua.Controls.Button()
+            Me._btnClearFilter = New Wildgrape.Aqua.Controls.Button()
+            Me._grpSummary = New System.Windows.Forms.GroupBox()
+            Me._lblProgressTrack = New System.Windows.Forms.Label()
+            Me._lblProgressBar = New System.Windows.Forms.Label()
+            Me._lblSpentAmount = New System.Windows.Forms.Label()
+            Me._lblBudgetTotal = New System.Windows.Forms.Label()
+            Me._lblSpentTotal = New System.Windows.Forms.Label()
+            Me._mainTabControl = New System.Windows.Forms.TabControl()
+            Me._budgetItemsTabPage = New System.Windows.Forms.TabPage()
+            Me.BudgetItemGrid = New System.Windows.Forms.DataGridView()
+            Me._anchorButton = New Wildgrape.Aqua.Controls.Button()
+            Me._btnPrintItems = New Wildgrape.Aqua.Controls.Button()
+            Me._reportBudgetCalendarButton = New Wildgrape.Aqua.Controls.Button()
+            Me._btnCalendar = New Wildgrape.Aqua.Controls.Button()
+            Me._categoryTab = New System.Windows.Forms.TabPage()
+            Me._categoryGrid = New System.Windows.Forms.DataGridView()
+            Me._chartTab = New System.Windows.Forms.TabPage()
+            Me._notesTextBox = New System.Windows.Forms.TextBox()
+            Me._btnSaveNotes = New Wildgrape.Aqua.Controls.Button()
+            Me._reportTabControl = New System.Windows.Forms.TabControl()
+            Me._reportTab = New System.Windows.Forms.TabPage()
+            Me._btnPersonalOps = New Wildgrape.Aqua.Controls.Button()
+            Me._btnHelp = New Wildgrape.Aqua.Controls.Button()
+            Me._btnReset = New Wildgrape.Aqua.Controls.Button()
+            Me._btnClose = New Wildgrape.Aqua.Controls.Button()
+            Me._helpLink = New System.Windows.Forms.LinkLabel()
+            Me._linkHelp = New System.Windows.Forms.LinkLabel()
+            Me._linkSupport = New System.Windows.Forms.LinkLabel()
+            Me._budgetItemData = New dsBudgetItem()
+            Me._categories = New dsCategory()
+            Me._userSettings = New dsUserSpecific()
+            Me._allData = New dsAll()
+            Me._periodTypeData = New dsPeriodType()
+            Me._controlData = New System.Data.DataSet()
+            Me._categoryManageData = New System.Data.DataSet()
+            Me._budgetDataSet = New System.Data.DataSet()
+            Me._vistaDbConnection = New VistaDB.Provider.VistaDBConnection()
+            Me._budgetItemDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._budgetItemSelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._budgetItemInsertVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._budgetItemUpdateVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._budgetItemDeleteVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._categoryDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._categorySelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._categoryInsertVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._categoryUpdateVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._categoryDeleteVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._periodTypeDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._periodTypeSelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._userSpecificDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._userSpecificSelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._userSpecificInsertCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._userSpecificUpdateVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._userSpecificDeleteCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._allDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._allSelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._controlDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._controlSelectCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._itemReportDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._categoryManageDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
+            Me._categoryManageSelectCommand = New VistaDB.Provider.VistaDBCommand()
+            Me._mainSplitter.Panel1.SuspendLayout()
+            Me._mainSplitter.Panel2.SuspendLayout()
+            Me._mainSplitter.SuspendLayout()
+            Me._mainTabControl.SuspendLayout()
+            Me._reportTabControl.SuspendLayout()
+            CType(Me.BudgetItemGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+            CType(Me._categoryGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+            Me.SuspendLayout()
+            '
+            'MainStatusBar
+            '
+            Me.MainStatusBar.Panels.AddRange(New System.Windows.Forms.StatusBarPanel() {Me.StatusPanelLeft, Me._statusPanelTotal, Me._statusPanelSpent})
+            Me.MainStatusBar.ShowPanels = True
+            Me.MainStatusBar.Name = "MainStatusBar"
+            Me.StatusPanelLeft.AutoSize = System.Windows.Forms.StatusBarPanelAutoSize.Spring
+            Me._statusPanelTotal.Width = 180
+            Me._statusPanelSpent.Width = 180
+            '
+            '_mainSplitter
+            '
+            Me._mainSplitter.Location = New System.Drawing.Point(0, 0)
+            Me._mainSplitter.Name = "_mainSplitter"
+            Me._mainSplitter.Size = New System.Drawing.Size(960, 490)
+            Me._mainSplitter.SplitterDistance = 230
+            Me._mainSplitter.Panel1.Controls.Add(Me._grpFilters)
+            Me._mainSplitter.Panel2.Controls.Add(Me._mainTabControl)
+            '
+            '_grpFilters
+            '
+            Me._grpFilters.Controls.AddRange(New System.Windows.Forms.Control() {Me._categoryFilterList, Me._applyCategoryFilterCheckBox, Me._chkNonActiveFilter, Me._btnManageCategories, Me._btnClearFilter})
+            Me._grpFilters.Location = New System.Drawing.Point(4, 4)
+            Me._grpFilters.Name = "_grpFilters"
+            Me._grpFilters.Size = New System.Drawing.Size(222, 480)
+            Me._grpFilters.Text = "Filters"
+            Me._applyCategoryFilterCheckBox.Location = New System.Drawing.Point(8, 20)
+            Me._applyCategoryFilterCheckBox.Size = New System.Drawing.Size(206, 22)
+            Me._applyCategoryFilterCheckBox.Text = "Apply category filter"
+            Me._categoryFilterList.CheckOnClick = True
+            Me._categoryFilterList.Location = New System.Drawing.Point(8, 46)
+            Me._categoryFilterList.Size = New System.Drawing.Size(206, 334)
+            Me._chkNonActiveFilter.Location = New System.Drawing.Point(8, 386)
+            Me._chkNonActiveFilter.Size = New System.Drawing.Size(206, 22)
+            Me._chkNonActiveFilter.Text = "Show inactive items"
+            Me._btnManageCategories.Location = New System.Drawing.Point(8, 414)
+            Me._btnManageCategories.Size = New System.Drawing.Size(206, 26)
+            Me._btnManageCategories.Text = "Manage Categories"
+            Me._btnClearFilter.Location = New System.Drawing.Point(8, 446)
+            Me._btnClearFilter.Size = New System.Drawing.Size(100, 26)
+            Me._btnClearFilter.Text = "Exit"
+            '
+            '_mainTabControl
+            '
+            Me._mainTabControl.Controls.AddRange(New System.Windows.Forms.Control() {Me._budgetItemsTabPage, Me._categoryTab, Me._chartTab})
+            Me._mainTabControl.Location = New System.Drawing.Point(0, 0)
+            Me._mainTabControl.Name = "_mainTabControl"
+            Me._mainTabControl.Size = New System.Drawing.Size(724, 486)
+            Me._budgetItemsTabPage.Controls.AddRange(New System.Windows.Forms.Control() {Me.BudgetItemGrid, Me._anchorButton, Me._btnPrintItems, Me._reportBudgetCalendarButton, Me._btnCalendar})
+            Me._budgetItemsTabPage.Text = "Budget Items"
+            Me.BudgetItemGrid.Location = New System.Drawing.Point(4, 38)
+            Me.BudgetItemGrid.Name = "BudgetItemGrid"
+            Me.BudgetItemGrid.Size = New System.Drawing.Size(708, 418)
+            Me._anchorButton.Location = New System.Drawing.Point(4, 6)
+            Me._anchorButton.Size = New System.Drawing.Size(130, 26)
+            Me._anchorButton.Text = "Add New Budget"
+            Me._btnPrintItems.Location = New System.Drawing.Point(140, 6)
+            Me._btnPrintItems.Size = New System.Drawing.Size(90, 26)
+            Me._btnPrintItems.Text = "Print"
+            Me._btnCalendar.Location = New System.Drawing.Point(236, 6)
+            Me._btnCalendar.Size = New System.Drawing.Size(90, 26)
+            Me._btnCalendar.Text = "Pie Chart"
+            Me._reportBudgetCalendarButton.Location = New System.Drawing.Point(582, 6)
+            Me._reportBudgetCalendarButton.Size = New System.Drawing.Size(130, 26)
+            Me._reportBudgetCalendarButton.Text = "Budget Calendar"
+            Me._categoryTab.Controls.Add(Me._categoryGrid)
+            Me._categoryTab.Text = "Categories"
+            Me._categoryGrid.Location = New System.Drawing.Point(4, 6)
+            Me._categoryGrid.Name = "_categoryGrid"
+            Me._categoryGrid.Size = New System.Drawing.Size(708, 450)
+            Me._chartTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._notesTextBox, Me._btnSaveNotes})
+            Me._chartTab.Text = "Notes"
+            Me._notesTextBox.Multiline = True
+            Me._notesTextBox.Location = New System.Drawing.Point(4, 38)
+            Me._notesTextBox.Size = New System.Drawing.Size(708, 418)
+            Me._btnSaveNotes.Enabled = False
+            Me._btnSaveNotes.Location = New System.Drawing.Point(4, 6)
+            Me._btnSaveNotes.Size = New System.Drawing.Size(100, 26)
+            Me._btnSaveNotes.Text = "Save Notes"
+            '
+            '_grpSummary
+            '
+            Me._grpSummary.Controls.AddRange(New System.Windows.Forms.Control() {Me._lblSpentAmount, Me._lblProgressBar, Me._lblProgressTrack, Me._lblBudgetTotal, Me._lblSpentTotal})
+            Me._grpSummary.Location = New System.Drawing.Point(4, 492)
+            Me._grpSummary.Name = "_grpSummary"
+            Me._grpSummary.Size = New System.Drawing.Size(560, 100)
+            Me._grpSummary.Text = "Summary"
+            Me._lblProgressTrack.BackColor = System.Drawing.Color.Gainsboro
+            Me._lblProgressTrack.Location = New System.Drawing.Point(8, 24)
+            Me._lblProgressTrack.Size = New System.Drawing.Size(400, 18)
+            Me._lblProgressTrack.Text = "-"
+            Me._lblProgressBar.BackColor = System.Drawing.Color.Black
+            Me._lblProgressBar.Location = New System.Drawing.Point(8, 24)
+            Me._lblProgressBar.Size = New System.Drawing.Size(0, 18)
+            Me._lblSpentAmount.AutoSize = True
+            Me._lblSpentAmount.Location = New System.Drawing.Point(8, 46)
+            Me._lblBudgetTotal.Location = New System.Drawing.Point(420, 24)
+            Me._lblBudgetTotal.Size = New System.Drawing.Size(130, 18)
+            Me._lblSpentTotal.Location = New System.Drawing.Point(420, 46)
+            Me._lblSpentTotal.Size = New System.Drawing.Size(130, 18)
+            '
+            '_reportTabControl
+            '
+            Me._reportTabControl.Controls.Add(Me._reportTab)
+            Me._reportTabControl.Location = New System.Drawing.Point(570, 492)
+            Me._reportTabControl.Name = "_reportTabControl"
+            Me._reportTabControl.Size = New System.Drawing.Size(386, 100)
+            Me._reportTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._btnPersonalOps, Me._btnHelp, Me._btnReset, Me._btnClose, Me._helpLink, Me._linkHelp, Me._linkSupport})
+            Me._reportTab.Text = "Tasks"
+            Me._btnPersonalOps.Location = New System.Drawing.Point(4, 6)
+            Me._btnPersonalOps.Size = New System.Drawing.Size(90, 24)
+            Me._btnPersonalOps.Text = "Preferences"
+            Me._btnHelp.Location = New System.Drawing.Point(98, 6)
+            Me._btnHelp.Size = New System.Drawing.Size(90, 24)
+            Me._btnHelp.Text = "Help Topics"
+            Me._btnReset.Location = New System.Drawing.Point(192, 6)
+            Me._btnReset.Size = New System.Drawing.Size(90, 24)
+            Me._btnReset.Text = "Category Help"
+            Me._btnClose.Location = New System.Drawing.Point(286, 6)
+            Me._btnClose.Size = New System.Drawing.Size(90, 24)
+            Me._btnClose.Text = "Budget Help"
+            Me._helpLink.Location = New System.Drawing.Point(4, 40)
+            Me._helpLink.Size = New System.Drawing.Size(110, 18)
+            Me._helpLink.Text = "Help"
+            Me._linkHelp.Location = New System.Drawing.Point(120, 40)
+            Me._linkHelp.Size = New System.Drawing.Size(110, 18)
+            Me._linkHelp.Text = "Online help"
+            Me._linkSupport.Location = New System.Drawing.Point(236, 40)
+            Me._linkSupport.Size = New System.Drawing.Size(110, 18)
+            Me._linkSupport.Text = "Support"
+            '
+            'datasets
+            '
+            Me._controlData.Tables.Add(TBLNAME_CONTROL)
+            Me._categoryManageData.Tables.Add("Category")
+            Me._budgetDataSet.Tables.Add("Report")
+            '
+            'VistaDB connection and adapters
+            '
+            Me.DbConnection = Me._vistaDbConnection
+            Me._budgetItemDataAdapter.SelectCommand = Me._budgetItemSelectVdbCommand
+            Me._budgetItemDataAdapter.InsertCommand = Me._budgetItemInsertVdbCommand
+            Me._budgetItemDataAdapter.UpdateCommand = Me._budgetItemUpdateVdbCommand
+            Me._budgetItemDataAdapter.DeleteCommand = Me._budgetItemDeleteVdbCommand
+            Me._budgetItemDataAdapter.TableMappings.Add("Table", "BudgetItem")
+            Me._budgetItemSelectVdbCommand.CommandText = "SELECT ID, PeriodID AS UserID, ShortDescription, LongDescription, InstalmentAmount, InstalmentPeriodType, InstalmentFrequency, Type, Active, LastInstalmentDate, AmountRequired, Recurs, Deleted, Category, PaydayContributionAmount FROM BUDGET_ITEM WHERE PeriodID = @Period"
+            Me._budgetItemInsertVdbCommand.CommandText = "INSERT INTO BUDGET_ITEM (PeriodID, ShortDescription, LongDescription, Category, InstalmentAmount, InstalmentPeriodType, InstalmentFrequency, Type, Active, LastInstalmentDate, Recurs, Deleted) VALUES (@UserID, @ShortDescription, @LongDescription, @Category, @InstalmentAmount, @InstalmentPeriodType, @InstalmentFrequency, @Type, @Active, @LastInstalmentDate, @Recurs, @Deleted)"
+            Me._budgetItemUpdateVdbCommand.CommandText = "UPDATE BUDGET_ITEM SET ShortDescription = @ShortDescription, LongDescription = @LongDescription, Category = @Category, InstalmentAmount = @InstalmentAmount, InstalmentPeriodType = @InstalmentPeriodType, InstalmentFrequency = @InstalmentFrequency, Type = @Type, Active = @Active, LastInstalmentDate = @LastInstalmentDate, Recurs = @Recurs, Deleted = @Deleted WHERE ID = @ID"
+            Me._budgetItemDeleteVdbCommand.CommandText = "DELETE FROM BUDGET_ITEM WHERE ID = @ID"
+            Me._categoryDataAdapter.SelectCommand = Me._categorySelectVdbCommand
+            Me._categoryDataAdapter.InsertCommand = Me._categoryInsertVdbCommand
+            Me._categoryDataAdapter.UpdateCommand = Me._categoryUpdateVdbCommand
+            Me._categoryDataAdapter.DeleteCommand = Me._categoryDeleteVdbCommand
+            Me._categoryDataAdapter.TableMappings.Add("Table", "Category")
+            Me._categorySelectVdbCommand.CommandText = "SELECT ID, UserID, DESCR FROM CATEGORY"
+            Me._categoryInsertVdbCommand.CommandText = "INSERT INTO CATEGORY (UserID, DESCR) VALUES (@UserID, @DESCR)"
+            Me._categoryUpdateVdbCommand.CommandText = "UPDATE CATEGORY SET DESCR = @DESCR WHERE ID = @ID"
+            Me._categoryDeleteVdbCommand.CommandText = "DELETE FROM CATEGORY WHERE ID = @ID"
+            Me._periodTypeDataAdapter.SelectCommand = Me._periodTypeSelectVdbCommand
+            Me._periodTypeSelectVdbCommand.CommandText = "SELECT ID, DESCR, SEQ_NUMBER FROM PERIOD_TYPE ORDER BY SEQ_NUMBER"
+            Me._userSpecificDataAdapter.SelectCommand = Me._userSpecificSelectVdbCommand
+            Me._userSpecificDataAdapter.InsertCommand = Me._userSpecificInsertCommand
+            Me._userSpecificDataAdapter.UpdateCommand = Me._userSpecificUpdateVdbCommand
+            Me._userSpecificDataAdapter.DeleteCommand = Me._userSpecificDeleteCommand
+            Me._userSpecificSelectVdbCommand.CommandText = "SELECT ID, id_autokey AS UserID, UserName AS usrName, payperiod AS PayPeriod, paymilestone AS PayMilestone, minimumamount AS NetIncome, Notes FROM aaeuser"
+            Me._userSpecificInsertCommand.CommandText = "INSERT INTO aaeuser (id_autokey, UserName, payperiod, minimumamount, paymilestone) VALUES (@UserID, @usrName, @PayPeriod, @NetIncome, @PayMilestone)"
+            Me._userSpecificUpdateVdbCommand.CommandText = "UPDATE aaeuser SET UserName = @usrName, payperiod = @PayPeriod, minimumamount = @NetIncome, paymilestone = @PayMilestone WHERE ID = @ID"
+            Me._userSpecificDeleteCommand.CommandText = "DELETE FROM aaeuser WHERE ID = @ID"
+            Me._allDataAdapter.SelectCommand = Me._allSelectVdbCommand
+            Me._allSelectVdbCommand.CommandText = "SELECT ID AS BudgetID, PeriodID AS UserID, ShortDescription, LongDescription, InstalmentAmount, InstalmentFrequency, Type, Active, Deleted, AmountRequired AS Amount, Recurs, InstalmentPeriodType, Category, LastInstalmentDate AS LastDueDate, InstalmentFrequency AS DateInc, InstalmentPeriodType AS MonthStart, ShortDescription AS Descr FROM BUDGET_ITEM"
+            Me._controlDataAdapter.SelectCommand = Me._controlSelectCommand
+            Me._controlDataAdapter.TableMappings.Add("Table", TBLNAME_CONTROL)
+            Me._controlSelectCommand.CommandText = "SELECT C.ID, C.UserID, C.DESCR, B.Category, B.ID AS BudgetItemID FROM CATEGORY C INNER JOIN BUDGET_ITEM B ON B.Category = C.ID"
+            Me._categoryManageDataAdapter.SelectCommand = Me._categoryManageSelectCommand
+            Me._categoryManageSelectCommand.CommandText = "SELECT ID, UserID, DESCR FROM CATEGORY"
+            For Each command As VistaDB.Provider.VistaDBCommand In New VistaDB.Provider.VistaDBCommand() {Me._budgetItemSelectVdbCommand, Me._budgetItemInsertVdbCommand, Me._budgetItemUpdateVdbCommand, Me._budgetItemDeleteVdbCommand, Me._categorySelectVdbCommand, Me._categoryInsertVdbCommand, Me._categoryUpdateVdbCommand, Me._categoryDeleteVdbCommand, Me._periodTypeSelectVdbCommand, Me._userSpecificSelectVdbCommand, Me._userSpecificInsertCommand, Me._userSpecificUpdateVdbCommand, Me._userSpecificDeleteCommand, Me._allSelectVdbCommand, Me._controlSelectCommand, Me._categoryManageSelectCommand}
+                command.Connection = Me.DbConnection
+            Next
+            '
+            'BudgetSwift
+            '
+            Me.ClientSize = New System.Drawing.Size(960, 620)
+            Me.Controls.AddRange(New System.Windows.Forms.Control() {Me._mainSplitter, Me._grpSummary, Me._reportTabControl, Me.MainStatusBar})
+            Me.Name = "BudgetSwift"
+            Me.Text = "Budget"
+            Me._mainSplitter.Panel1.ResumeLayout(False)
+            Me._mainSplitter.Panel2.ResumeLayout(False)
+            Me._mainSplitter.ResumeLayout(False)
+            Me._mainTabControl.ResumeLayout(False)
+            Me._reportTabControl.ResumeLayout(False)
+            CType(Me.BudgetItemGrid, System.ComponentModel.ISupportInitialize).EndInit()
+            CType(Me._categoryGrid, System.ComponentModel.ISupportInitialize).EndInit()
+            Me.ResumeLayout(False)
+        End Sub
+
 #End Region
 
         ''' <summary>
@@ -20,7 +296,7 @@ Namespace BudgetSwift.Startup
         ''' </summary>
         Public Sub BtnSaveCategoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
             _isRefreshing = True
-            UpdateTransactionRow(DaCategory, CType(_categories, DataSet), StringResources.LookupString(-1892276243))
+            UpdateTransactionRow(_categoryDataAdapter, CType(_categories, DataSet), StringResources.LookupString(-1892276243))
             ' Set only after the save above, because UpdateTransactionRow does nothing while this
             ' flag is true; here it stops any nested save while the tables are cleared and
             ' refilled.
@@ -28,9 +304,9 @@ Namespace BudgetSwift.Startup
 
             ' Cleared before filling so rows no longer in the database do not remain.
             _categories.Clear()
-            DaCategory.Fill(_categories, StringResources.LookupString(-1892276243))
+            _categoryDataAdapter.Fill(_categories, StringResources.LookupString(-1892276243))
             _controlData.Clear()
-            DaReport.Fill(_controlData, StringResources.LookupString(-1892276230))
+            _controlDataAdapter.Fill(_controlData, StringResources.LookupString(-1892276230))
             ChkApplyCategoryFilterCheckedChanged(Nothing, Nothing)
 
             _isRefreshing = False
@@ -54,8 +330,8 @@ Namespace BudgetSwift.Startup
                 ' is replaced with that copy.
                 Dim ds As DataSet = dsorig.Copy
                 Try
-                    If VistaConnection.State <> ConnectionState.Open Then
-                        VistaConnection.Open()
+                    If DbConnection.State <> ConnectionState.Open Then
+                        DbConnection.Open()
                     End If
                     Console.WriteLine("update transation row...")
                     changeTable = ds.Tables(tableName).GetChanges()
@@ -107,13 +383,13 @@ Namespace BudgetSwift.Startup
         Public Sub DaBudgetItemRowUpdated(ByVal sender As Object, ByVal e As VistaDBRowUpdatedEventArgs)
             RefreshBudgetAfterUpdate(sender, e)
             Dim id As Integer = 0
-            Dim selectLast As New SqlClient.SqlCommand("SELECT @@IDENTITY FROM BUDGET_ITEM", DbConnection)
+            Dim selectLast As New VistaDBCommand("SELECT @@IDENTITY FROM BUDGET_ITEM", DbConnection)
 
             If e.StatementType = StatementType.Insert Then
                 id = selectLast.ExecuteScalar
                 e.Row.Item(StringResources.LookupString(-1892276332)) = id
                 _budgetItemData.GetBudgetItemTable().Clear()
-                DaBudgetItem.Fill(_budgetItemData.GetBudgetItemTable())
+                _budgetItemDataAdapter.Fill(_budgetItemData.GetBudgetItemTable())
             End If
         End Sub
 
@@ -215,6 +491,13 @@ Namespace BudgetSwift.Startup
                 MessageBox.Show("Another instance is toggling wait for it to finish before running another instance!")
                 Environment.Exit(1)
             End If
+            SplashScreen.ShowSplashScreen()
+            ' Mono's Windows Forms fails when two threads create windows at the same time, so the
+            ' main form waits until the splash is up.
+            Do While SplashScreen.SplashForm Is Nothing OrElse Not SplashScreen.SplashForm.Visible
+                Thread.Sleep(50)
+            Loop
+            AddHandler l_domain.AssemblyLoad, AddressOf MyAssemblyLoadEventHandler
             Try
                 Application.Run(New BudgetSwift())
             Catch ex As Exception
@@ -286,29 +569,29 @@ Namespace BudgetSwift.Startup
         Private Sub AddAdapterParameters(ByRef l_loading As Loading)
             ' Delete and update parameters bind the key to DataRowVersion.Original, so the row is
             ' found by the key it had when loaded even after the current value was edited.
-            AuditDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
-            AuditInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
+            _userSpecificDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+            _userSpecificInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
                               New VistaDBParameter(StringResources.LookupString(-1892277931), VistaDB.VistaDBType.NVarChar, 200, StringResources.LookupString(-1892277982)), _
                               New VistaDBParameter(StringResources.LookupString(-1892277968), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274633)), _
                               New VistaDBParameter(StringResources.LookupString(-1892278013), VistaDB.VistaDBType.Money, 0, StringResources.LookupString(-1892276479)), _
                               New VistaDBParameter(StringResources.LookupString(-1892277998), VistaDB.VistaDBType.DateTime, 8, StringResources.LookupString(-1892274669))})
-            AuditUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277931), VistaDB.VistaDBType.NVarChar, 200, StringResources.LookupString(-1892277982)), _
+            _userSpecificUpdateVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277931), VistaDB.VistaDBType.NVarChar, 200, StringResources.LookupString(-1892277982)), _
                              New VistaDBParameter(StringResources.LookupString(-1892277968), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892274633)), _
                                New VistaDBParameter(StringResources.LookupString(-1892278013), VistaDB.VistaDBType.Money, 0, StringResources.LookupString(-1892276479)), _
                                New VistaDBParameter(StringResources.LookupString(-1892277998), VistaDB.VistaDBType.DateTime, 8, StringResources.LookupString(-1892274669)), _
                                New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
 
-            PeriodTypeDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+            _categoryDeleteVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
 
-            PeriodTypeInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
+            _categoryInsertVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276669)), _
                              New VistaDBParameter(StringResources.LookupString(-1892277786), VistaDB.VistaDBType.VarChar, 200, StringResources.LookupString(-1892278161))})
 
-            PeriodTypeUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277786), VistaDB.VistaDBType.VarChar, 200, StringResources.LookupString(-1892278161)), _
+            _categoryUpdateVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277786), VistaDB.VistaDBType.VarChar, 200, StringResources.LookupString(-1892278161)), _
                              New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
 
-            BudgetItemDeleteCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277771), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
+            _budgetItemDeleteVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277771), VistaDB.VistaDBType.Int, 4, System.Data.ParameterDirection.Input, False, StringResources.LookupString(-1892276332), DataRowVersion.Original, Nothing)})
 
-            BudgetItemInsertCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892276669)), _
+            _budgetItemInsertVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277945), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892276669)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277818), VistaDB.VistaDBType.VarChar, 50, StringResources.LookupString(-1892274548)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277842), VistaDB.VistaDBType.Text, Integer.MaxValue, StringResources.LookupString(-1892276642)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277833), VistaDB.VistaDBType.Int, 4, StringResources.LookupString(-1892276243)), _
@@ -321,7 +604,7 @@ Namespace BudgetSwift.Startup
                          New VistaDBParameter(StringResources.LookupString(-1892277739), VistaDB.VistaDBType.Bit, 1, StringResources.LookupString(-1892276712)), _
                           New VistaDBParameter(StringResources.LookupString(-1892277533), VistaDB.VistaDBType.Bit, 1, StringResources.LookupString(-1892277520))})
 
-            BudgetItemUpdateCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276332)), _
+            _budgetItemUpdateVdbCommand.Parameters.AddRange(New VistaDBParameter() {New VistaDBParameter(StringResources.LookupString(-1892277939), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276332)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277818), VistaDB.VistaDBType.NChar, 0, StringResources.LookupString(-1892274548)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277842), VistaDB.VistaDBType.Text, 0, StringResources.LookupString(-1892276642)), _
                          New VistaDBParameter(StringResources.LookupString(-1892277833), VistaDB.VistaDBType.Int, 0, StringResources.LookupString(-1892276243)), _
@@ -337,17 +620,17 @@ Namespace BudgetSwift.Startup
             ' OverwriteChanges makes Fill replace both the current and original values of rows
             ' with matching keys, so a refill after a save picks up what the database now holds
             ' and drops local edits.
-            DaBudgetItem.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaPeriodUser.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaAudit.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _budgetItemDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _userSpecificDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _allDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
 
-            DaCategory.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaReportAudit.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaReport.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaAuditCategory.FillLoadOption = System.Data.LoadOption.OverwriteChanges
-            DaPeriodType.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _categoryDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _itemReportDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _controlDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _categoryManageDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
+            _periodTypeDataAdapter.FillLoadOption = System.Data.LoadOption.OverwriteChanges
 
-            DaPeriodUser.Fill(_userSettings.GetUserSpecificTable())
+            _userSpecificDataAdapter.Fill(_userSettings.GetUserSpecificTable())
             ' The table holds every user's rows; the view shows only this user's.
             _userSettings.GetUserSpecificTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
 
@@ -374,7 +657,7 @@ Namespace BudgetSwift.Startup
                 End While
                 ' Reloads so the row has the values stored in the database.
                 _userSettings.Clear()
-                DaPeriodUser.Fill(_userSettings.GetUserSpecificTable())
+                _userSpecificDataAdapter.Fill(_userSettings.GetUserSpecificTable())
                 _userSettings.GetUserSpecificTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
             End If
             ' Rows(0) exists here: either the view was not empty, or the loop above ran until it
@@ -384,18 +667,18 @@ Namespace BudgetSwift.Startup
             Else
                 _notesTextBox.Text = String.Empty
             End If
-            If VistaConnection.State <> ConnectionState.Open Then
-                VistaConnection.Open()
+            If DbConnection.State <> ConnectionState.Open Then
+                DbConnection.Open()
             End If
 
-            DaPeriodType.Fill(_periodTypeData.GetPeriodTypeTable())
+            _periodTypeDataAdapter.Fill(_periodTypeData.GetPeriodTypeTable())
             _budgetItemData.GetBudgetItemTable().DefaultView.AllowDelete = True
             ' The grid shows no new-row line, but rows can still be edited and deleted.
             _budgetItemData.GetBudgetItemTable().DefaultView.AllowNew = False
             _budgetItemData.GetBudgetItemTable().DefaultView.AllowEdit = True
 
-            _budgetItemData.GetBudgetItemTable().PaymentDateColumn().ReadOnly = False
-            _budgetItemData.GetBudgetItemTable().IncludeInTotalColumn().ReadOnly = False
+            _budgetItemData.GetBudgetItemTable().LastInstalmentDateColumn().ReadOnly = False
+            _budgetItemData.GetBudgetItemTable().ActiveColumn().ReadOnly = False
 
             _budgetItemBindingManager = MyBase.BindingContext(_budgetItemData.GetBudgetItemTable())
             _categoryBindingManager = MyBase.BindingContext(_categories.GetCategoryTable())
@@ -403,22 +686,22 @@ Namespace BudgetSwift.Startup
             ' The user id is written into the command text in place of the parameter. The text
             ' must contain exactly "PeriodID = @Period" or Replace changes nothing. The new
             ' command does not carry over the old command's parameters.
-            DaBudgetItem.SelectCommand = New VistaDBCommand(DaBudgetItem.SelectCommand.CommandText.Replace("PeriodID = @Period", "PeriodID = " & m_userid), VistaConnection)
-            DaBudgetItem.Fill(_budgetItemData, StringResources.LookupString(-1892276713))
+            _budgetItemDataAdapter.SelectCommand = New VistaDBCommand(_budgetItemDataAdapter.SelectCommand.CommandText.Replace("PeriodID = @Period", "PeriodID = " & m_userid), DbConnection)
+            _budgetItemDataAdapter.Fill(_budgetItemData, StringResources.LookupString(-1892276713))
 
             UpdateBudgetItems()
 
-            DaCategory.Fill(_budgetItemData, StringResources.LookupString(-1892276243))
+            _categoryDataAdapter.Fill(_budgetItemData, StringResources.LookupString(-1892276243))
             _budgetItemData.GetCategoryTable().DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
 
-            DaReport.Fill(_controlData, StringResources.LookupString(-1892276230))
+            _controlDataAdapter.Fill(_controlData, StringResources.LookupString(-1892276230))
 
-            DaCategory.Fill(_categories, StringResources.LookupString(-1892276243))
+            _categoryDataAdapter.Fill(_categories, StringResources.LookupString(-1892276243))
             _categories.GetTableCollection()(0).DefaultView.RowFilter = StringResources.LookupString(-1892274577) & m_userid
 
             If Not _chkNonActiveFilter.Checked Then
-                Session.BudgetFilter(String.Empty)
-                _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = Session.BudgetItemFilter()
+                AppConstants.filter_TransactionListCategory = String.Empty
+                _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
                 BudgetItemGrid.Refresh()
             End If
 
@@ -440,14 +723,14 @@ Namespace BudgetSwift.Startup
             AddHandler _mainTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
             AddHandler _reportTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
 
-            AddHandler Help_Topics.Click, AddressOf ShowGeneralHelp
+            AddHandler _btnHelp.Click, AddressOf ShowGeneralHelp
             AddHandler _btnReset.Click, AddressOf ShowCategoryHelp
             AddHandler _btnClose.Click, AddressOf ShowBudgetHelp
             AddHandler _btnCalendar.Click, AddressOf ShowPieChart
 
-            AddHandler DaAudit.RowUpdated, AddressOf DaAllRowUpdated
-            AddHandler DaBudgetItem.RowUpdated, AddressOf DaBudgetItemRowUpdated
-            AddHandler DaPeriodType.RowUpdated, AddressOf DaPeriodTypeRowUpdated
+            AddHandler _allDataAdapter.RowUpdated, AddressOf DaAllRowUpdated
+            AddHandler _budgetItemDataAdapter.RowUpdated, AddressOf DaBudgetItemRowUpdated
+            AddHandler _periodTypeDataAdapter.RowUpdated, AddressOf DaPeriodTypeRowUpdated
 
             AddHandler _categories.GetCategoryTable().RowChanged, AddressOf CategoryRowChanged
             AddHandler _budgetItemData.GetBudgetItemTable().BudgetItemRowChanged, AddressOf BudgetItem_RowChanged

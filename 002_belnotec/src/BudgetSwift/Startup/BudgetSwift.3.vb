@@ -30,7 +30,7 @@ Partial Public Class BudgetSwift
             Return
         End If
         _isFormReady = True
-        chklstCategoryFilter.SetItemChecked(e.Index, Not (e.NewValue = CheckState.Unchecked))
+        _categoryFilterList.SetItemChecked(e.Index, Not (e.NewValue = CheckState.Unchecked))
         _isFormReady = False
         Call ChkApplyCategoryFilterCheckedChanged(Nothing, Nothing)
     End Sub
@@ -55,14 +55,14 @@ Partial Public Class BudgetSwift
     Public ReadOnly Property pDaUserSpecific() As VistaDBDataAdapter
         Get
 
-            Return daUserSpecific
+            Return _userSpecificDataAdapter
         End Get
     End Property
 
     Public ReadOnly Property pDaBudgetItem() As VistaDBDataAdapter
         Get
 
-            Return administrivia
+            Return _budgetItemDataAdapter
         End Get
     End Property
     Public ReadOnly Property pDsControl1() As DataSet
@@ -73,7 +73,7 @@ Partial Public Class BudgetSwift
     Public ReadOnly Property pDaControl() As VistaDBDataAdapter
         Get
 
-            Return daControl
+            Return _controlDataAdapter
         End Get
     End Property
     Public ReadOnly Property pDsAll1() As dsAll
@@ -88,7 +88,7 @@ Partial Public Class BudgetSwift
     End Property
     Public ReadOnly Property pDaCategoryManage() As VistaDBDataAdapter
         Get
-            Return daCategoryManage
+            Return _categoryManageDataAdapter
         End Get
     End Property
     Public ReadOnly Property Data_Path() As String
@@ -162,16 +162,16 @@ Partial Public Class BudgetSwift
 
         mgrForm.Budget = Me
         Call mgrForm.ShowDialog()
-        Call chklstCategoryFilter.DataBindings.Clear()
-        chklstCategoryFilter.DataSource = _categories.GetTableCollection()(0)
-        chklstCategoryFilter.DisplayMember = "Category_Name"
-        chklstCategoryFilter.ValueMember = COLNAME_CATEGORY_ID
-        Call chklstCategoryFilter.Refresh()
+        Call _categoryFilterList.DataBindings.Clear()
+        _categoryFilterList.DataSource = _categories.GetTableCollection()(0)
+        _categoryFilterList.DisplayMember = _categories.GetCategoryTable().DESCRColumn.ColumnName
+        _categoryFilterList.ValueMember = COLNAME_CATEGORY_ID
+        Call _categoryFilterList.Refresh()
 
         Call _controlData.Tables(0).Clear()
 
         Call _controlData.Tables(TBLNAME_CONTROL).BeginLoadData()
-        Call daControl.Fill(_controlData, TBLNAME_CONTROL)
+        Call _controlDataAdapter.Fill(_controlData, TBLNAME_CONTROL)
         Call _controlData.Tables(TBLNAME_CONTROL).EndLoadData()
 
     End Sub
@@ -194,11 +194,11 @@ Partial Public Class BudgetSwift
 
         End If
 
-        If chklstCategoryFilter.CheckedItems.Count = 0 Then
+        If _categoryFilterList.CheckedItems.Count = 0 Then
             AppConstants.filter_TransactionListCategory = String.Empty
             _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
 
-            Call administrivia.Fill(_budgetItemData)
+            Call _budgetItemDataAdapter.Fill(_budgetItemData)
 
             Call UpdateBudgetItems()
             updateload.Close()
@@ -210,7 +210,7 @@ Partial Public Class BudgetSwift
 
             AppConstants.filter_TransactionListCategory = String.Empty
             _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
-            Call administrivia.Fill(_budgetItemData)
+            Call _budgetItemDataAdapter.Fill(_budgetItemData)
 
             Call UpdateBudgetItems()
             updateload.Close()
@@ -222,10 +222,10 @@ Partial Public Class BudgetSwift
         Dim strFilter As String = String.Empty
         Dim drCategory_Control As DataRow
         Dim drvCategory_Control As DataRowView
-        For intCount As Integer = 0 To chklstCategoryFilter.CheckedItems.Count - 1
-            drvCategory_Control = CType(chklstCategoryFilter.CheckedItems.Item(intCount), DataRowView)
+        For intCount As Integer = 0 To _categoryFilterList.CheckedItems.Count - 1
+            drvCategory_Control = CType(_categoryFilterList.CheckedItems.Item(intCount), DataRowView)
             drCategory_Control = drvCategory_Control.Row
-            strFilter = strFilter & drCategory_Control.Item(chklstCategoryFilter.ValueMember).ToString & Comma
+            strFilter = strFilter & drCategory_Control.Item(_categoryFilterList.ValueMember).ToString & Comma
         Next
         strFilter = Mid(strFilter, 1, Len(strFilter) - 1)
 
@@ -233,7 +233,7 @@ Partial Public Class BudgetSwift
         Call _controlData.Clear()
 
         Call _controlData.Tables(TBLNAME_CONTROL).BeginLoadData()
-        Call daControl.Fill(_controlData, TBLNAME_CONTROL)
+        Call _controlDataAdapter.Fill(_controlData, TBLNAME_CONTROL)
         Call _controlData.Tables(TBLNAME_CONTROL).EndLoadData()
         _controlData.Tables(TBLNAME_CONTROL).DefaultView.RowFilter = COLNAME_CATEGORY_ID & " IN(" & strFilter & ")"
 
@@ -255,7 +255,7 @@ Partial Public Class BudgetSwift
         _controlData.Tables(TBLNAME_CONTROL).DefaultView.RowFilter = String.Empty
         AppConstants.filter_TransactionListCategory = COLNAME_CONTROL_ID & " IN(" & strInFilter & ")"
 
-        Call administrivia.Fill(_budgetItemData)
+        Call _budgetItemDataAdapter.Fill(_budgetItemData)
 
         _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
 
@@ -326,7 +326,7 @@ Partial Public Class BudgetSwift
             AppConstants.FallbackText = String.Empty
         End If
         _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
-        Call administrivia.Fill(_budgetItemData)
+        Call _budgetItemDataAdapter.Fill(_budgetItemData)
         Call UpdateBudgetItems()
         updateload.Close()
         updateload = Nothing
@@ -338,7 +338,7 @@ Partial Public Class BudgetSwift
             Call CloseNotice()
 
             _budgetDataSet.Clear()
-            Call daAll.Fill(_budgetDataSet.Tables(0))
+            Call _allDataAdapter.Fill(_budgetDataSet.Tables(0))
 
 
 
@@ -438,10 +438,10 @@ Partial Public Class BudgetSwift
 
     Public Sub btnSaveNotesClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim cmd As New VistaDBCommand
-        cmd.Connection = dbConnection
-        cmd.CommandText = StringResources.LookupString(-1892271697) & Replace(_notesTextBox.Text, StringResources.LookupString(-1892271737), StringResources.LookupString(-1892271713)) & StringResources.LookupString(-1892271722) & _userSettings.GetUserSpecificTable().DefaultView.ToTable().Rows(0).Item(COLNAME_CATEGORY_ID)
-        If dbConnection.State <> ConnectionState.Open Then
-            dbConnection.Open()
+        cmd.Connection = DbConnection
+        cmd.CommandText = StringResources.LookupString(-1892271697) & Replace(_notesTextBox.Text, StringResources.LookupString(-1892271737), StringResources.LookupString(-1892271713)) & StringResources.LookupString(-1892271722) & m_userid
+        If DbConnection.State <> ConnectionState.Open Then
+            DbConnection.Open()
         End If
         cmd.ExecuteNonQuery()
         _btnSaveNotes.Enabled = False

@@ -11,6 +11,11 @@ Imports BudgetCalc
 
 Namespace BudgetSwift.Startup
 
+''' <summary>
+''' Receives the state a saved row had before the save.
+''' </summary>
+Public Delegate Sub BudgetUpdatedHandler(ByVal drs As DataRowState)
+
 Partial Public Class BudgetSwift
     Inherits Form
 
@@ -32,7 +37,7 @@ Partial Public Class BudgetSwift
 #End Region
 
     Private _isFormReady As Boolean = False
-    Private _budgetState As MessageDialog
+    Private _budgetState As Callout
     Public Shared dwCookie2 As Integer
 
     ''' <summary>
@@ -62,7 +67,7 @@ Partial Public Class BudgetSwift
     Friend StatusPanelLeft As StatusBarPanel
     Friend StatusPanelRight As StatusBarPanel
 
-    Friend DbConnection As SqlConnection
+    Friend DbConnection As VistaDB.Provider.VistaDBConnection
 
     Private _transactionSelectCommand As SqlCommand
     Private _transactionInsertCommand As SqlCommand
@@ -403,6 +408,7 @@ Partial Public Class BudgetSwift
         AddHandler _categoryFilterList.ItemCheck, AddressOf ChklstCategoryFilterItemCheck
         AddHandler _notesTextBox.TextChanged, AddressOf TxtNotesTextChanged
         AddHandler UpdatedEvent, AddressOf DataUpdated
+        _rowSaveCallback = Sub(drs As DataRowState) RaiseEvent UpdatedEvent(drs)
     End Sub
 
     ''' <summary>

@@ -34,12 +34,12 @@ Public Class UserPreferences
     Private Sub UserPreferencesLoad(ByVal sender As Object, ByVal e As System.EventArgs)
         FormStyling.ApplyFlatStyleToForm(Me)
 
-        If m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows.Count > 0 Then
+        If m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows.Count > 0 Then
 
-            txtUserName.Text = CStr(IIf(IsDBNull(m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("userName")), String.Empty, m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("userName")))
-            txtPayPeriod.Text = CStr(m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("PayPeriod"))
-            dtpPayMilestone.Text = CStr(m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("PayMilestone"))
-            _amountTextBox.Text = Format(m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("minimumAmount"), "#,##0.00")
+            txtUserName.Text = CStr(IIf(IsDBNull(m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("usrName")), String.Empty, m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("usrName")))
+            txtPayPeriod.Text = CStr(m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("PayPeriod"))
+            dtpPayMilestone.Value = CDate(m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("PayMilestone"))
+            _amountTextBox.Text = Format(m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("NetIncome"), "#,##0.00")
 
         End If
 
@@ -93,18 +93,18 @@ Public Class UserPreferences
             Dim adb As DataTable
             Dim dr As DataRow
 
-            If m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows.Count = 0 Then
-                dr = m_Parent.pDsUserSpecific1.aae.NewRow
+            If m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows.Count = 0 Then
+                dr = m_Parent.pDsUserSpecific1.GetUserSpecificTable().NewRow
 
-                dr("id_autokey") = m_Parent.m_userid
-                dr("userName") = txtUserName.Text
+                dr("UserID") = m_Parent.m_userid
+                dr("usrName") = txtUserName.Text
                 dr("PayPeriod") = txtPayPeriod.Text
                 dr("PayMilestone") = BudgetCalc.DateOnly(New VistaDB.VistaDBTypes.VistaDBDateTime(dtpPayMilestone.Value)).Value
-                dr("minimumAmount") = _amountTextBox.Text
+                dr("NetIncome") = _amountTextBox.Text
 
-                m_Parent.pDsUserSpecific1.aae.Rows.Add(dr)
+                m_Parent.pDsUserSpecific1.GetUserSpecificTable().Rows.Add(dr)
 
-                adb = CType(m_Parent.pDsUserSpecific1.aae.GetChanges, DataTable)
+                adb = CType(m_Parent.pDsUserSpecific1.GetUserSpecificTable().GetChanges, DataTable)
 
                 m_Parent.pDaUserSpecific.Update(adb)
 
@@ -116,13 +116,13 @@ Public Class UserPreferences
 
             Dim icode As Integer
             Dim cmd1 As New VistaDBCommand
-            Dim cn1 As VistaDBConnection = m_Parent.CreateConnection
+            Dim cn1 As VistaDBConnection = m_Parent.DbConnection
 
             Dim pname As New VistaDBParameter("@userName", IIf(txtUserName.Text <> String.Empty, txtUserName.Text, Nothing))
             Dim pperiod As New VistaDBParameter("@PayPeriod", IIf(txtPayPeriod.Text <> String.Empty, txtPayPeriod.Text, Nothing))
             Dim pmilestone As New VistaDBParameter("@PayMilestone", BudgetCalc.DateOnly(New VistaDB.VistaDBTypes.VistaDBDateTime(dtpPayMilestone.Value)).Value)
             Dim pamount As New VistaDBParameter("@minimumAmount", IIf(_amountTextBox.Text <> String.Empty, _amountTextBox.Text, Nothing))
-            Dim pid As New VistaDBParameter("@id_autokey", m_Parent.pDsUserSpecific1.aae.DefaultView.ToTable.Rows(0)("id_autokey"))
+            Dim pid As New VistaDBParameter("@id_autokey", m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows(0)("UserID"))
 
             If cn1.State <> ConnectionState.Open Then cn1.Open()
 
@@ -143,7 +143,7 @@ Public Class UserPreferences
             End With
 
             m_Parent.pDsUserSpecific1.Clear()
-            m_Parent.pDaUserSpecific.Fill(m_Parent.pDsUserSpecific1.aae)
+            m_Parent.pDaUserSpecific.Fill(m_Parent.pDsUserSpecific1.GetUserSpecificTable())
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -163,7 +163,7 @@ Public Class UserPreferences
         'encrypt password
         Dim ed As New TripleDesCipher
         Dim cmd1 As New VistaDBCommand
-        Dim cn1 As VistaDBConnection = m_Parent.CreateConnection
+        Dim cn1 As VistaDBConnection = m_Parent.DbConnection
 
         Dim pname As New VistaDBParameter("@password", ed.Encrypt(txtPassword.Text))
         Dim puser As New VistaDBParameter("@id_autokey", m_Parent.m_userid)
