@@ -8,8 +8,9 @@ Public Class CalendarCell
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, _
             ByVal dataGridViewCellStyle As DataGridViewCellStyle)
 
-        ' Set the value of the editing control to the current cell value.
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' Set the value of the editing control to the current cell value. Mono's text box cell would
+        ' put its own text box in as the grid's editing control (Mono's grid sets up the picker).
+        If Type.GetType("Mono.Runtime") Is Nothing Then MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
         ' The grid builds its editing control from EditType, so this cast holds only while
         ' EditType returns CalendarEditingControl.
         Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)

@@ -145,7 +145,6 @@ Partial Class UserPreferences
         'btnOK
         '
         Me.btnOK.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnOK.ImageIndex = 0
         Me.btnOK.ImageList = Me.ImageList1
