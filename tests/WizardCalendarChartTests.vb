@@ -135,6 +135,8 @@ Public Class WizardCalendarChartTests
         Const insert As String = "INSERT INTO BUDGET_ITEM (PeriodID, ShortDescription, InstalmentAmount, InstalmentPeriodType, InstalmentFrequency, LastInstalmentDate) VALUES (7, @p0, 10, @p1, @p2, @p3)"
         Scalar(main, insert, "Rent", 2, 1, #1/15/2030#)
         Scalar(main, insert, "Gym", 4, 14, #3/1/2030#)
+        Scalar(main, insert.Replace("(7,", "(8,"), "Other user's", 2, 1, #1/15/2030#)
+        main._allDataAdapter.SelectCommand.Parameters.Add(New VistaDB.Provider.VistaDBParameter("@Period", 7))
         main._allDataAdapter.Fill(main.pDsAll1.GetPeriodicTransactionTable())
         Dim cal As New BudgetCalendar With {.m_Parent = main}
         cal.Show()

@@ -262,7 +262,7 @@ Namespace BudgetSwift.Startup
             Me._userSpecificUpdateVdbCommand.CommandText = "UPDATE aaeuser SET UserName = @usrName, payperiod = @PayPeriod, minimumamount = @NetIncome, paymilestone = @PayMilestone WHERE ID = @ID"
             Me._userSpecificDeleteCommand.CommandText = "DELETE FROM aaeuser WHERE ID = @ID"
             Me._allDataAdapter.SelectCommand = Me._allSelectVdbCommand
-            Me._allSelectVdbCommand.CommandText = "SELECT ID AS BudgetID, PeriodID AS UserID, ShortDescription, LongDescription, InstalmentAmount, InstalmentFrequency, Type, Active, Deleted, AmountRequired AS Amount, Recurs, InstalmentPeriodType, Category, LastInstalmentDate AS LastDueDate, InstalmentFrequency AS DateInc, InstalmentPeriodType AS MonthStart, ShortDescription AS Descr FROM BUDGET_ITEM"
+            Me._allSelectVdbCommand.CommandText = "SELECT ID AS BudgetID, PeriodID AS UserID, ShortDescription, LongDescription, InstalmentAmount, InstalmentFrequency, Type, Active, Deleted, AmountRequired AS Amount, Recurs, InstalmentPeriodType, Category, LastInstalmentDate AS LastDueDate, InstalmentFrequency AS DateInc, InstalmentPeriodType AS MonthStart, ShortDescription AS Descr FROM BUDGET_ITEM WHERE PeriodID = @Period"
             Me._controlDataAdapter.SelectCommand = Me._controlSelectCommand
             Me._controlDataAdapter.TableMappings.Add("Table", TBLNAME_CONTROL)
             Me._controlSelectCommand.CommandText = "SELECT C.ID, C.UserID, C.DESCR, B.Category, B.ID AS BudgetItemID FROM CATEGORY C INNER JOIN BUDGET_ITEM B ON B.Category = C.ID"
@@ -687,6 +687,7 @@ Namespace BudgetSwift.Startup
             ' must contain exactly "PeriodID = @Period" or Replace changes nothing. The new
             ' command does not carry over the old command's parameters.
             _budgetItemDataAdapter.SelectCommand = New VistaDBCommand(_budgetItemDataAdapter.SelectCommand.CommandText.Replace("PeriodID = @Period", "PeriodID = " & m_userid), DbConnection)
+            _allDataAdapter.SelectCommand.Parameters.Add(New VistaDBParameter("@Period", m_userid))
             _budgetItemDataAdapter.Fill(_budgetItemData, StringResources.LookupString(-1892276713))
 
             UpdateBudgetItems()
