@@ -85,10 +85,7 @@ Public Class LoginTests
         AddUser("bob", "pw")
         ShowLogin("ann", "pw", "")
         ' Closes the confirmation box that the delete shows.
-        Dim closer As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
-        AddHandler closer.Tick, Sub() Application.OpenForms.OfType(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
-        login.BtnDeleteClick(Nothing, Nothing)
-        closer.Dispose()
+        Answered(Sub() login.BtnDeleteClick(Nothing, Nothing))
         Assert.Equal("bob", Scalar(main, "SELECT USERNAME FROM BUDGETSWIFT_USERS"))
         Assert.Equal(1L, CLng(Scalar(main, "SELECT COUNT(*) FROM BUDGETSWIFT_USERS")))
         Assert.Equal("", Field("txtUserName").Text)

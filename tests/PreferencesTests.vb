@@ -4,22 +4,6 @@ Imports belnotec.BudgetSwift.Startup
 
 Public Class PreferencesTests
 
-    ' Runs the action while a timer closes each message box it shows; returns how many it closed.
-    Private Shared Function Answered(ByVal action As Action) As Integer
-        Dim closed As Integer = 0
-        Using timer As New Timer With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                           box.Close()
-                                           closed += 1
-                                       Next
-                                   End Sub
-            timer.Start()
-            action()
-        End Using
-        Return closed
-    End Function
-
     Private Shared Function Box(ByVal prefs As Form, ByVal name As String) As TextBox
         Return CType(prefs.Controls.Find(name, True)(0), TextBox)
     End Function

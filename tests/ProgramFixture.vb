@@ -28,6 +28,22 @@ Public Module ProgramFixture
         Return form
     End Function
 
+    ' Runs the action while a timer closes each message box it shows; returns how many it closed.
+    Public Function Answered(ByVal action As Action) As Integer
+        Dim closed As Integer = 0
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           box.Close()
+                                           closed += 1
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return closed
+    End Function
+
     ''' <summary>Runs a statement or query on the form's database and returns the first value.</summary>
     Public Function Scalar(ByVal form As BudgetSwift, ByVal sql As String, ByVal ParamArray values() As Object) As Object
         Dim command As New VistaDB.Provider.VistaDBCommand(sql, form.DbConnection)

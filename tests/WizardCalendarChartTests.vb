@@ -26,10 +26,7 @@ Public Class WizardCalendarChartTests
     ' The adapter's write is blocked (its parameters are hidden strings) and the message box
     ' UpdateTransactionRow shows for it is closed by a timer.
     Private Shared Sub Finish(ByVal wiz As BudgetItemWiz)
-        Using t As New Timer With {.Interval = 100, .Enabled = True}
-            AddHandler t.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
-            Press(wiz, "Finish")
-        End Using
+        Answered(Sub() Press(wiz, "Finish"))
     End Sub
 
     Private Shared Function Values(ByVal row As DataRow) As Object()

@@ -309,33 +309,6 @@ Namespace Provider
             End Set
         End Property
 
-        Public Shadows Property InsertCommand() As VistaDBCommand
-            Get
-                Return CType(MyBase.InsertCommand, VistaDBCommand)
-            End Get
-            Set(ByVal value As VistaDBCommand)
-                MyBase.InsertCommand = value
-            End Set
-        End Property
-
-        Public Shadows Property UpdateCommand() As VistaDBCommand
-            Get
-                Return CType(MyBase.UpdateCommand, VistaDBCommand)
-            End Get
-            Set(ByVal value As VistaDBCommand)
-                MyBase.UpdateCommand = value
-            End Set
-        End Property
-
-        Public Shadows Property DeleteCommand() As VistaDBCommand
-            Get
-                Return CType(MyBase.DeleteCommand, VistaDBCommand)
-            End Get
-            Set(ByVal value As VistaDBCommand)
-                MyBase.DeleteCommand = value
-            End Set
-        End Property
-
         Protected Overrides Function CreateRowUpdatedEvent(ByVal dataRow As DataRow, ByVal command As IDbCommand, ByVal statementType As StatementType, ByVal tableMapping As DataTableMapping) As RowUpdatedEventArgs
             Return New VistaDBRowUpdatedEventArgs(dataRow, command, statementType, tableMapping)
         End Function
