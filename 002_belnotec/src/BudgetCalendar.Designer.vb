@@ -125,7 +125,7 @@ Partial Public Class BudgetCalendar
     Me.Controls.Add(Me.btnPrint)
     Me.HelpButton = True
     Me.hpMain.SetHelpKeyword(Me, "help/HowDoesTheBudgeTOOLWork.htm")
-    Me.hpMain.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TopicId)
+    Me.hpMain.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
     Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
     Me.Name = "BudgetCalendar"
     Me.hpMain.SetShowHelp(Me, True)

@@ -375,7 +375,7 @@ Partial Class BudgetItemWiz
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.HelpButton = True
         Me.hp.SetHelpKeyword(Me, "Creating_A_Bill.htm")
-        Me.hp.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TopicId)
+        Me.hp.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "BudgetItemWiz"

@@ -74,7 +74,7 @@ Partial Class Login
         '
         Me.btnAddNew.Cursor = System.Windows.Forms.Cursors.Hand
         Me.helpProvider1.SetHelpKeyword(Me.btnAddNew, "html\new_user.html")
-        Me.helpProvider1.SetHelpNavigator(Me.btnAddNew, System.Windows.Forms.HelpNavigator.TopicId)
+        Me.helpProvider1.SetHelpNavigator(Me.btnAddNew, System.Windows.Forms.HelpNavigator.Topic)
         Me.btnAddNew.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnAddNew.ImageIndex = 1
         Me.btnAddNew.ImageList = Me.ButtonImageList
@@ -99,7 +99,7 @@ Partial Class Login
         '
         Me.btnDelete.Cursor = System.Windows.Forms.Cursors.Hand
         Me.helpProvider1.SetHelpKeyword(Me.btnDelete, "html\deleting_a_user.html")
-        Me.helpProvider1.SetHelpNavigator(Me.btnDelete, System.Windows.Forms.HelpNavigator.TopicId)
+        Me.helpProvider1.SetHelpNavigator(Me.btnDelete, System.Windows.Forms.HelpNavigator.Topic)
         Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnDelete.ImageIndex = 3
         Me.btnDelete.ImageList = Me.ButtonImageList
@@ -159,6 +159,7 @@ Partial Class Login
         Me.lblMatchWarning.Size = New System.Drawing.Size(226, 28)
         Me.lblMatchWarning.TabIndex = 12
         Me.lblMatchWarning.Text = "*Passwords do not match*"
+        Me.lblMatchWarning.Visible = False
         '
         'lblNewPasswordInstructions
         '
@@ -215,7 +216,7 @@ Partial Class Login
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.HelpButton = True
         Me.helpProvider1.SetHelpKeyword(Me, "html\login.html")
-        Me.helpProvider1.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.TopicId)
+        Me.helpProvider1.SetHelpNavigator(Me, System.Windows.Forms.HelpNavigator.Topic)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False

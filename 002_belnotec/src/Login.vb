@@ -111,7 +111,7 @@ Public Class Login
 
 
     Public Sub BtnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
-        System.Windows.Forms.Help.ShowHelp(Me, "eBookkeeper", System.Windows.Forms.HelpNavigator.TopicId, "html\login.html")
+        System.Windows.Forms.Help.ShowHelp(Me, "eBookkeeper", System.Windows.Forms.HelpNavigator.Topic, "html\login.html")
     End Sub
 
     Public Sub BtnOKClick(ByVal sender As Object, ByVal e As EventArgs)
@@ -148,7 +148,7 @@ Public Class Login
             vdbCMD.Parameters.Add(vdbUserParameter)
 
             ' look for user in database that matches the name provided and the password
-            vdbCMD.CommandText = "SELECT USERID FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD LIKE @Password"
+            vdbCMD.CommandText = "SELECT USERID FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD = @Password"
             i = vdbCMD.ExecuteScalar
             vdbconnection.Close()
             objFrmLoading.Close()
@@ -276,7 +276,7 @@ Public Class Login
         vdbCMD.Parameters.Add(vdbUserParameter)
 
         ' look for user in database that matches the name provided and the password
-        vdbCMD.CommandText = "SELECT USERID FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD LIKE @Password"
+        vdbCMD.CommandText = "SELECT USERID FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD = @Password"
         i = vdbCMD.ExecuteScalar
         vdbconnection.Close()
 
@@ -291,7 +291,7 @@ Public Class Login
             vdbCMD.Parameters.Add(vdbParameter)
             vdbCMD.Parameters.Add(vdbUserParameter)
 
-            vdbCMD.CommandText = "DELETE FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD LIKE @Password"
+            vdbCMD.CommandText = "DELETE FROM BUDGETSWIFT_USERS WHERE USERNAME = @UserName AND PASSWORD = @Password"
             i = vdbCMD.ExecuteNonQuery
             vdbconnection.Close()
 

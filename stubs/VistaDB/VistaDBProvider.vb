@@ -23,10 +23,6 @@ Namespace Provider
         Inherits DbConnection
         Private _connection As SqliteConnection
 
-        Shared Sub New()
-            SqliteFunction.RegisterFunction(GetType(LikeFunction))
-        End Sub
-
         Public Overrides Property ConnectionString() As String
         Public Overrides ReadOnly Property Database() As String = String.Empty
         Public Overrides ReadOnly Property DataSource() As String = String.Empty
@@ -73,24 +69,6 @@ Namespace Provider
 
         Protected Overrides Function CreateDbCommand() As DbCommand
             Return New VistaDBCommand(Nothing, Me)
-        End Function
-    End Class
-
-    ' Debian's SQLite is built so that LIKE never matches a BLOB, and the program looks up stored
-    ' password bytes with LIKE. This like() reads a BLOB's bytes as characters, one per byte.
-    <SqliteFunction(Name:="like", Arguments:=2, FuncType:=FunctionType.Scalar)>
-    Friend Class LikeFunction
-        Inherits SqliteFunction
-
-        Public Overrides Function Invoke(ByVal args() As Object) As Object
-            If IsDBNull(args(0)) OrElse IsDBNull(args(1)) Then Return DBNull.Value
-            Dim pattern As String = "^" & Regex.Escape(AsText(args(0))).Replace("%", ".*").Replace("_", ".") & "$"
-            Return If(Regex.IsMatch(AsText(args(1)), pattern, RegexOptions.IgnoreCase Or RegexOptions.CultureInvariant Or RegexOptions.Singleline), 1, 0)
-        End Function
-
-        Private Shared Function AsText(ByVal value As Object) As String
-            If TypeOf value Is Byte() Then Return Text.Encoding.GetEncoding(28591).GetString(CType(value, Byte()))
-            Return Convert.ToString(value, Globalization.CultureInfo.InvariantCulture)
         End Function
     End Class
 
