@@ -19,12 +19,13 @@ Public Class PreferencesTests
         main.m_userid = 7
         ' The totals recalculated after a save read columns by hidden names; this flag skips them.
         main.m_UpdatingTotals = True
+        ' The program names the insert's parameters with hidden strings; here they carry its own names.
+        main._userSpecificInsertCommand.Parameters.AddRange({"UserID", "usrName", "PayPeriod", "NetIncome", "PayMilestone"}.Select(Function(c) New VistaDB.Provider.VistaDBParameter("@" & c, VistaDB.VistaDBType.NVarChar, 0, c)).ToArray())
         Dim prefs As New UserPreferences With {.m_Parent = main}
         prefs.Show()
         Enter(prefs, "Ann", "14", "$1,234.50")
         prefs.dtpPayMilestone.Value = New Date(2024, 3, 5, 13, 30, 0)
-        ' The adapter's write goes through parameters named by hidden strings, so it stops there.
-        Answered(Sub() prefs.btnOK.PerformClick())
+        Assert.Equal(0, Answered(Sub() prefs.btnOK.PerformClick()))
 
         Dim row As DataRow = main.pDsUserSpecific1.GetUserSpecificTable().Rows(0)
         Assert.Equal(7, row("UserID"))
@@ -32,6 +33,7 @@ Public Class PreferencesTests
         Assert.Equal(14, row("PayPeriod"))
         Assert.Equal(New Date(2024, 3, 5), row("PayMilestone"))
         Assert.Equal(1234.5D, CDec(row("NetIncome")))
+        Assert.Equal("Ann 14 1234.5", Scalar(main, "SELECT UserName || ' ' || payperiod || ' ' || minimumamount FROM aaeuser WHERE id_autokey = 7"))
         Assert.Equal(DialogResult.OK, prefs.DialogResult)
         prefs.Dispose()
         main.Dispose()
@@ -147,6 +149,10 @@ Public Class PreferencesTests
         loadedList.Items.Add("old")
         exporter.LoadListBoxFromXml(loadedList, Path.Combine(folder, "list.xml"))
         Assert.Equal({"p", "q"}, loadedList.Items.Cast(Of String)())
+        ' A combo lists the first column of each row.
+        Dim combo As New ComboBox
+        Assert.Equal(0, Answered(Sub() exporter.LoadComboBoxFromXml(combo, Path.Combine(folder, "view.xml"), "datainfo")))
+        Assert.Equal({"x", "y"}, combo.Items.Cast(Of String)())
         Dim table As DataTable = Nothing
         exporter.LoadTableFromXml(Path.Combine(folder, "view.xml"), table)
         Assert.Equal({"y", "2"}, table.Rows(1).ItemArray.Cast(Of String)())
@@ -174,6 +180,7 @@ Public Class PreferencesTests
         Dim table As New DataTable
         table.Columns.Add("Due", GetType(Date))
         table.Rows.Add(New Date(2024, 1, 15))
+        table.Rows.Add(New Date(2024, 2, 1))
         Dim form As New Form
         Dim grid As New DataGridView With {.AutoGenerateColumns = False, .Dock = DockStyle.Fill}
         grid.Columns.Add(New CalendarColumn With {.DataPropertyName = "Due"})
@@ -183,10 +190,18 @@ Public Class PreferencesTests
         grid.CurrentCell = grid(0, 0)
         grid.BeginEdit(True)
         Dim picker = CType(grid.EditingControl, DateTimePicker)
+        Dim edited = Function() CType(grid.EditingControl, IDataGridViewEditingControl).EditingControlValueChanged
         Assert.Equal(New Date(2024, 1, 15), picker.Value.Date)
+        Assert.False(edited())
+        ' As an arrow key in the picker does: the date changes with no drop-down opened.
+        picker.Focus()
         picker.Value = New Date(2024, 3, 9)
+        Assert.True(edited())
         grid.EndEdit()
         Assert.Equal(New Date(2024, 3, 9), table.Rows(0)("Due"))
+        grid.CurrentCell = grid(0, 1)
+        grid.BeginEdit(True)
+        Assert.False(edited())
         form.Dispose()
     End Sub
 

@@ -170,6 +170,12 @@ Public Class WizardCalendarChartTests
             Assert.Equal({Color.Blue.ToArgb(), Color.Green.ToArgb(), Color.Green.ToArgb()}, {at(60), at(120), at(300)})
         End Using
         IO.File.Delete(file)
+        ' A hover over a slice redraws the picture; the image it replaces is released.
+        Dim pic As PictureBox = pie.Controls.OfType(Of PictureBox)().Single()
+        Dim drawn As Image = pic.Image
+        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pic, {New MouseEventArgs(MouseButtons.None, 0, pic.Width \ 2 + 30, pic.Height \ 2, 0)})
+        Assert.NotSame(drawn, pic.Image)
+        Assert.Throws(Of ArgumentException)(Function() drawn.Width)
         pie.Close()
         main.Dispose()
     End Sub

@@ -13,7 +13,7 @@ Public NotInheritable Class CalendarColumn
         End Get
         Set(ByVal value As DataGridViewCell)
             ' Ensure that the cell used for the template is a CalendarCell.
-            If Not value Is Nothing AndAlso Not value.[GetType]().IsAssignableFrom(GetType(belnotec.CalendarCell)) Then
+            If Not value Is Nothing AndAlso Not GetType(belnotec.CalendarCell).IsAssignableFrom(value.[GetType]()) Then
                 Throw New InvalidCastException("Must be a CalendarCell")
             End If
             MyBase.CellTemplate = value
@@ -119,12 +119,24 @@ Friend NotInheritable Class CalendarEditingControl
     End Property
 
     ''' <summary>
-    ''' A drop-down choice counts as an edit only when the calendar closes. Marking the cell dirty
+    ''' A drop-down choice counts as an edit when the calendar closes. Marking the cell dirty
     ''' lets the grid commit the new date.
     ''' </summary>
     Protected Overrides Sub OnCloseUp(ByVal eventargs As EventArgs)
         valueIsChanged = True
         Me.EditingControlDataGridView.NotifyCurrentCellDirty(True)
         MyBase.OnCloseUp(eventargs)
+    End Sub
+
+    ''' <summary>
+    ''' A date stepped with a key that the picker claims is an edit too, with no drop-down to close.
+    ''' </summary>
+    Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
+        ' The cell's own date is set by InitializeEditingControl before the picker has the focus.
+        If Me.Focused Then
+            valueIsChanged = True
+            Me.EditingControlDataGridView.NotifyCurrentCellDirty(True)
+        End If
+        MyBase.OnValueChanged(eventargs)
     End Sub
 End Class

@@ -58,7 +58,8 @@ Public NotInheritable Class DataExporter
 
             Ds.WriteXml(filetoSave)
         Catch ex As Exception
-
+            ' A failed write reaches the caller, which would otherwise take the file as saved.
+            Throw
         End Try
 
 
@@ -81,7 +82,8 @@ Public NotInheritable Class DataExporter
 
             Ds.WriteXml(filetoSave)
         Catch ex As Exception
-
+            ' A failed write reaches the caller, which would otherwise take the file as saved.
+            Throw
         End Try
 
 
@@ -129,7 +131,6 @@ Public NotInheritable Class DataExporter
         Dim dt As DataTable
         Dim drw As DataRow
         Dim i As Integer
-        Dim j As Integer
 
         Try
 
@@ -141,12 +142,10 @@ Public NotInheritable Class DataExporter
             Me.LoadedTable = dt
             For i = 0 To dt.Rows.Count - 1
                 drw = dt.Rows(i)
+                ' A combo item holds one value, so only the first column is listed; LoadedTable
+                ' keeps the others.
                 With Cbo
                     .Items.Add(drw(0))
-
-                    For j = 1 To dt.Columns.Count - 1
-                        .Items(i).SubItems.Add(drw(j))
-                    Next
                 End With
             Next
 

@@ -44,6 +44,7 @@ Public NotInheritable Class RadialChart
         mySeriesValue.Clear()
         myOldHot = -1
 
+        If bmpFore IsNot Nothing Then bmpFore.Dispose()
         bmpFore = Nothing
     End Sub
 
@@ -79,6 +80,9 @@ Public NotInheritable Class RadialChart
 
         Dim myValues As Array = SortArray(mySeriesValue.ToArray)
 
+        If bmpBack IsNot Nothing Then bmpBack.Dispose()
+        If bmpMaster IsNot Nothing Then bmpMaster.Dispose()
+        If bmpLabel IsNot Nothing Then bmpLabel.Dispose()
         bmpBack = Nothing
         bmpMaster = Nothing
         bmpLabel = Nothing
@@ -261,6 +265,9 @@ Public NotInheritable Class RadialChart
 
         Next
 
+        GFXBack.Dispose()
+        GFX.Dispose()
+        GFXLabel.Dispose()
         GFXOrg.Dispose()
         Present(PbxSource)
     End Sub
@@ -274,6 +281,7 @@ Public NotInheritable Class RadialChart
         'if hot area is diffrent than last hot area..
         If Not H = myOldHot Then
             'refresh the display
+            If bmpFore IsNot Nothing Then bmpFore.Dispose()
             bmpFore = Nothing
             Present(PbxSource)
             If H > -1 Then ShowHotArea(H, PbxSource)
@@ -357,7 +365,7 @@ Public NotInheritable Class RadialChart
 
                 ' Only the raised top-layer position of a slice is tested; the shadow layers that
                 ' Present draws lower down are not counted.
-                GFX.FillPie(New SolidBrush(Color.Black), PieX, PieY, PieWidth, PieHeight, myValues(Counter), myValues(Counter + 1) - myValues(Counter))
+                GFX.FillPie(Brushes.Black, PieX, PieY, PieWidth, PieHeight, myValues(Counter), myValues(Counter + 1) - myValues(Counter))
 
                 'get clicked color
                 Dim HotPnt As Color = TempBOT.GetPixel(X, Y)
@@ -370,6 +378,8 @@ Public NotInheritable Class RadialChart
         Next
 
         'release graphics object
+        GFX.Dispose()
+        TempBOT.Dispose()
         GFXORG.Dispose()
 
         'return hot area
@@ -452,6 +462,7 @@ Public NotInheritable Class RadialChart
         GFX.DrawPie(Pens.Black, PieX, PieY, PieWidth, PieHeight, myValues(X), myValues(X + 1) - myValues(X))
 
         'using graphics object 
+        GFX.Dispose()
         GFXOR.Dispose()
         Present(PbxSource)
     End Sub
@@ -475,10 +486,12 @@ Public NotInheritable Class RadialChart
         Dim X As Short
 
         ' A blank bitmap the size of the client area is set and then cloned to give an empty
-        ' canvas.
+        ' canvas. The image it replaces is released.
+        Dim OldImage As Image = PbxSource.Image
         TempBOT = New Bitmap(PbxSource.ClientSize.Width, PbxSource.ClientSize.Height, GFXOR)
         PbxSource.Image = TempBOT
         GFXOR.Dispose()
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         'get a copy of the image
         TempImage = CType(PbxSource.Image.Clone, Image)
@@ -506,6 +519,7 @@ Public NotInheritable Class RadialChart
         GFXOR.Dispose()
 
         PbxSource.Image = TempImage
+        TempBOT.Dispose()
     End Sub
 
     ''' <summary>

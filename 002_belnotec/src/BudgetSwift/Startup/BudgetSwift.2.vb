@@ -335,6 +335,8 @@ Namespace BudgetSwift.Startup
                     End If
                     Console.WriteLine("update transation row...")
                     changeTable = ds.Tables(tableName).GetChanges()
+                    ' The changes may lie in another table of the dataset; this one has none to save.
+                    If changeTable Is Nothing Then Exit Try
 
                     ' For these two tables every changed row that is not deleted gets the current
                     ' user id before saving; rs ends with the state of the last row in the loop.
@@ -493,8 +495,9 @@ Namespace BudgetSwift.Startup
             End If
             SplashScreen.ShowSplashScreen()
             ' Mono's Windows Forms fails when two threads create windows at the same time, so the
-            ' main form waits until the splash is up.
-            Do While SplashScreen.SplashForm Is Nothing OrElse Not SplashScreen.SplashForm.Visible
+            ' main form waits until the splash is up, with the window handle that the status and
+            ' close calls handed to the splash's thread need.
+            Do While SplashScreen.SplashForm Is Nothing OrElse Not SplashScreen.SplashForm.Visible OrElse Not SplashScreen.SplashForm.IsHandleCreated
                 Thread.Sleep(50)
             Loop
             AddHandler l_domain.AssemblyLoad, AddressOf MyAssemblyLoadEventHandler
@@ -749,6 +752,7 @@ Namespace BudgetSwift.Startup
             Dim pieChart As New PieChart
             pieChart.m_Parent = Me
             pieChart.ShowDialog()
+            pieChart.Dispose()
         End Sub
         Private Sub ShowBudgetHelp(ByVal sender As System.Object, ByVal e As System.EventArgs)
             Help.ShowHelp(Me, StringResources.LookupString(-1892274916), HelpNavigator.TopicId, StringResources.LookupString(-1892277361))

@@ -37,8 +37,8 @@ Namespace BudgetSwift.Gui.Dialogs
             End Get
         End Property
         Public Shared Sub ShowSplashScreen()
-            ' Make sure it's only launched once.
-            If _appsplash IsNot Nothing Then
+            ' Make sure it's only launched once, also while its thread has yet to make the form.
+            If _splashThread IsNot Nothing Then
                 Return
             End If
             _splashThread = New Thread(New ThreadStart(AddressOf ShowForm))
@@ -59,6 +59,11 @@ Namespace BudgetSwift.Gui.Dialogs
         ' Tells the splash screen to close.
         Public Shared Sub CloseForm(ByVal immediate As Boolean)
             If _appsplash Is Nothing Then
+                Return
+            End If
+            ' The form and its timer belong to the splash thread, so other threads hand the call to it.
+            If Thread.CurrentThread IsNot _splashThread Then
+                SplashForm.Invoke(New Action(Of Boolean)(AddressOf CloseForm), immediate)
                 Return
             End If
             If Not immediate Then
@@ -84,6 +89,10 @@ Namespace BudgetSwift.Gui.Dialogs
         Public Shared Sub SetStatus(ByVal newStatus As String)
             ' Once auto-close has started, status updates are ignored so "Loading..." stays shown.
             If (_appsplash Is Nothing OrElse SplashForm.AutoCloseTimer.Enabled) Then
+                Return
+            End If
+            If Thread.CurrentThread IsNot _splashThread Then
+                SplashForm.BeginInvoke(New Action(Of String)(AddressOf SetStatus), newStatus)
                 Return
             End If
             _splashStatus = newStatus
