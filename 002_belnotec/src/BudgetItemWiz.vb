@@ -256,8 +256,8 @@ Partial Public Class BudgetItemWiz
             newRow("Recurs") = True
 
 
-            ' If Rows.Add or the update throws, the reset below is skipped and the flag stays
-            ' True; after an update failure the added row also stays in the table.
+            ' UpdateTransactionRow shows a failed update itself and returns; if Rows.Add throws,
+            ' the Catch resets the flag.
             m_parent.m_SavingBudgetItem = True
             m_parent.pDsBudgetItem1.GetBudgetItemTable().Rows.Add(newRow)
 
@@ -270,6 +270,7 @@ Partial Public Class BudgetItemWiz
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            m_parent.m_SavingBudgetItem = False
         End Try
     End Sub
 
@@ -325,6 +326,7 @@ Partial Public Class BudgetItemWiz
             Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            m_parent.m_SavingBudgetItem = False
         End Try
     End Sub
 
@@ -348,7 +350,7 @@ Partial Public Class BudgetItemWiz
 
     Protected Overrides Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' File and topic match the HelpProvider settings in the designer; change both together.
-        System.Windows.Forms.Help.ShowHelp(Me, "Budget Swift.chm", HelpNavigator.TopicId, "Creating_A_Bill.htm")
+        System.Windows.Forms.Help.ShowHelp(Me, "Budget Swift.chm", HelpNavigator.Topic, "Creating_A_Bill.htm")
 
     End Sub
 

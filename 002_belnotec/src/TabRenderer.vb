@@ -123,6 +123,7 @@ Public NotInheritable Class TabRenderer
       End If
 
       g.Dispose()
+      bmp.Dispose()
     Catch ex As Exception
       Throw ex
     End Try

@@ -419,7 +419,7 @@ Partial Public Class BudgetSwift
 
         If _lblProgressTrack.Text = "-" Then Return
 
-        Dim lblNumericPercentValue As Decimal = CDec(Mid(_lblSpentAmount.Text, 1, _lblProgressTrack.Text.Length - 1))
+        Dim lblNumericPercentValue As Decimal = CDec(Mid(_lblSpentAmount.Text, 1, _lblSpentAmount.Text.Length - 1))
         Dim fltActualFraction As Decimal = lblNumericPercentValue / 100
         If fltActualFraction > 1 Then
             _lblProgressBar.BackColor = Color.Red
@@ -444,6 +444,7 @@ Partial Public Class BudgetSwift
             DbConnection.Open()
         End If
         cmd.ExecuteNonQuery()
+        cmd.Dispose()
         _btnSaveNotes.Enabled = False
     End Sub
 

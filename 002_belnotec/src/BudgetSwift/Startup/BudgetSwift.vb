@@ -470,7 +470,8 @@ Partial Public Class BudgetSwift
         annualBudget = CDec(_userSettings.GetUserSpecificTable().DefaultView.ToTable().Rows(0)(StringResources.LookupString(-1892276479)))
         _lblBudgetTotal.Text = Format(annualBudget, StringResources.LookupString(-1892276398))
         _lblSpentAmount.Text = Format(spentTotal, StringResources.LookupString(-1892276398))
-        ratio = spentTotal / annualBudget
+        ' With no annual budget set (a new user) the ratio stays 0.
+        If annualBudget <> 0 Then ratio = spentTotal / annualBudget
         ' Past 100% the bar is clamped to the track width and turns red. Otherwise it scales with
         ' the ratio. For example, a 200 px track at a ratio of 0.25 gives a 50 px bar.
         If ratio > 1 Then
@@ -482,7 +483,7 @@ Partial Public Class BudgetSwift
         End If
         ' This replaces the amount set a few lines up, so the label ends up showing the spent
         ' fraction in the ratio format.
-        _lblSpentAmount.Text = Format(spentTotal / annualBudget, StringResources.LookupString(-1892276463))
+        _lblSpentAmount.Text = Format(ratio, StringResources.LookupString(-1892276463))
         labelLocation = _lblSpentAmount.Location
         ' The label is moved so it starts one pixel left of the bar's right end and follows the
         ' bar as it grows.

@@ -28,7 +28,7 @@ Public Class UserPreferences
 #End Region
 
     Private Sub BtnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        System.Windows.Forms.Help.ShowHelp(Me, "haskey.chm", HelpNavigator.TopicId, "/html/setup/Preferences.htm")
+        System.Windows.Forms.Help.ShowHelp(Me, "haskey.chm", HelpNavigator.Topic, "/html/setup/Preferences.htm")
     End Sub
 
     Private Sub UserPreferencesLoad(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -89,6 +89,7 @@ Public Class UserPreferences
             Exit Sub
         End If
 
+        Dim saved As Boolean = False
         Try
             Dim adb As DataTable
             Dim dr As DataRow
@@ -110,6 +111,7 @@ Public Class UserPreferences
 
                 m_Parent.pDsUserSpecific1.AcceptChanges()
 
+                saved = True
                 Exit Sub
             End If
 
@@ -144,14 +146,21 @@ Public Class UserPreferences
 
             m_Parent.pDsUserSpecific1.Clear()
             m_Parent.pDaUserSpecific.Fill(m_Parent.pDsUserSpecific1.GetUserSpecificTable())
+            saved = True
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ' A settings row added for this save goes again, so a retry adds it anew.
+            m_Parent.pDsUserSpecific1.RejectChanges()
 
         Finally
-            m_Parent.UpdateBudgetItems()
-            Me.DialogResult = System.Windows.Forms.DialogResult.OK
-            Me.Close()
+            m_Parent.DbConnection.Close()
+            ' A failed save leaves the dialog open with its entries.
+            If saved Then
+                m_Parent.UpdateBudgetItems()
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                Me.Close()
+            End If
         End Try
 
 
@@ -199,8 +208,6 @@ Public Class UserPreferences
 
                     icode = .ExecuteNonQuery
 
-                    cn1.Close()
-
                     MessageBox.Show("Password has been successfully modified")
                 Else
                     MessageBox.Show("Passwords didn't match - please try again")
@@ -213,6 +220,7 @@ Public Class UserPreferences
             End If
 
         End With
+        cn1.Close()
 
     End Sub
    
