@@ -24,7 +24,7 @@ Namespace BudgetSwift.Startup
             Me._applyCategoryFilterCheckBox = New System.Windows.Forms.CheckBox()
             Me._chkNonActiveFilter = New System.Windows.Forms.CheckBox()
             Me._btnManageCategories = New Wildgrape.Aqua.Controls.Button()
-            Me._btnClearFilter = New Wildgrape.Aqua.Controls.Button()
+            Me._btnExit = New Wildgrape.Aqua.Controls.Button()
             Me._grpSummary = New System.Windows.Forms.GroupBox()
             Me._lblProgressTrack = New System.Windows.Forms.Label()
             Me._lblProgressBar = New System.Windows.Forms.Label()
@@ -34,21 +34,21 @@ Namespace BudgetSwift.Startup
             Me._mainTabControl = New System.Windows.Forms.TabControl()
             Me._budgetItemsTabPage = New System.Windows.Forms.TabPage()
             Me.BudgetItemGrid = New System.Windows.Forms.DataGridView()
-            Me._anchorButton = New Wildgrape.Aqua.Controls.Button()
+            Me._btnAddBudgetItem = New Wildgrape.Aqua.Controls.Button()
             Me._btnPrintItems = New Wildgrape.Aqua.Controls.Button()
             Me._reportBudgetCalendarButton = New Wildgrape.Aqua.Controls.Button()
-            Me._btnCalendar = New Wildgrape.Aqua.Controls.Button()
+            Me._btnPieChart = New Wildgrape.Aqua.Controls.Button()
             Me._categoryTab = New System.Windows.Forms.TabPage()
             Me._categoryGrid = New System.Windows.Forms.DataGridView()
-            Me._chartTab = New System.Windows.Forms.TabPage()
+            Me._notesTab = New System.Windows.Forms.TabPage()
             Me._notesTextBox = New System.Windows.Forms.TextBox()
             Me._btnSaveNotes = New Wildgrape.Aqua.Controls.Button()
-            Me._reportTabControl = New System.Windows.Forms.TabControl()
-            Me._reportTab = New System.Windows.Forms.TabPage()
+            Me._tasksTabControl = New System.Windows.Forms.TabControl()
+            Me._tasksTab = New System.Windows.Forms.TabPage()
             Me._btnPersonalOps = New Wildgrape.Aqua.Controls.Button()
             Me._btnHelp = New Wildgrape.Aqua.Controls.Button()
-            Me._btnReset = New Wildgrape.Aqua.Controls.Button()
-            Me._btnClose = New Wildgrape.Aqua.Controls.Button()
+            Me._btnCategoryHelp = New Wildgrape.Aqua.Controls.Button()
+            Me._btnBudgetHelp = New Wildgrape.Aqua.Controls.Button()
             Me._helpLink = New System.Windows.Forms.LinkLabel()
             Me._linkHelp = New System.Windows.Forms.LinkLabel()
             Me._linkSupport = New System.Windows.Forms.LinkLabel()
@@ -89,7 +89,7 @@ Namespace BudgetSwift.Startup
             Me._mainSplitter.Panel2.SuspendLayout()
             Me._mainSplitter.SuspendLayout()
             Me._mainTabControl.SuspendLayout()
-            Me._reportTabControl.SuspendLayout()
+            Me._tasksTabControl.SuspendLayout()
             CType(Me.BudgetItemGrid, System.ComponentModel.ISupportInitialize).BeginInit()
             CType(Me._categoryGrid, System.ComponentModel.ISupportInitialize).BeginInit()
             Me.SuspendLayout()
@@ -114,7 +114,7 @@ Namespace BudgetSwift.Startup
             '
             '_grpFilters
             '
-            Me._grpFilters.Controls.AddRange(New System.Windows.Forms.Control() {Me._categoryFilterList, Me._applyCategoryFilterCheckBox, Me._chkNonActiveFilter, Me._btnManageCategories, Me._btnClearFilter})
+            Me._grpFilters.Controls.AddRange(New System.Windows.Forms.Control() {Me._categoryFilterList, Me._applyCategoryFilterCheckBox, Me._chkNonActiveFilter, Me._btnManageCategories, Me._btnExit})
             Me._grpFilters.Location = New System.Drawing.Point(4, 4)
             Me._grpFilters.Name = "_grpFilters"
             Me._grpFilters.Size = New System.Drawing.Size(222, 480)
@@ -131,30 +131,30 @@ Namespace BudgetSwift.Startup
             Me._btnManageCategories.Location = New System.Drawing.Point(8, 414)
             Me._btnManageCategories.Size = New System.Drawing.Size(206, 26)
             Me._btnManageCategories.Text = "Manage Categories"
-            Me._btnClearFilter.Location = New System.Drawing.Point(8, 446)
-            Me._btnClearFilter.Size = New System.Drawing.Size(100, 26)
-            Me._btnClearFilter.Text = "Exit"
+            Me._btnExit.Location = New System.Drawing.Point(8, 446)
+            Me._btnExit.Size = New System.Drawing.Size(100, 26)
+            Me._btnExit.Text = "Exit"
             '
             '_mainTabControl
             '
-            Me._mainTabControl.Controls.AddRange(New System.Windows.Forms.Control() {Me._budgetItemsTabPage, Me._categoryTab, Me._chartTab})
+            Me._mainTabControl.Controls.AddRange(New System.Windows.Forms.Control() {Me._budgetItemsTabPage, Me._categoryTab, Me._notesTab})
             Me._mainTabControl.Location = New System.Drawing.Point(0, 0)
             Me._mainTabControl.Name = "_mainTabControl"
             Me._mainTabControl.Size = New System.Drawing.Size(724, 486)
-            Me._budgetItemsTabPage.Controls.AddRange(New System.Windows.Forms.Control() {Me.BudgetItemGrid, Me._anchorButton, Me._btnPrintItems, Me._reportBudgetCalendarButton, Me._btnCalendar})
+            Me._budgetItemsTabPage.Controls.AddRange(New System.Windows.Forms.Control() {Me.BudgetItemGrid, Me._btnAddBudgetItem, Me._btnPrintItems, Me._reportBudgetCalendarButton, Me._btnPieChart})
             Me._budgetItemsTabPage.Text = "Budget Items"
             Me.BudgetItemGrid.Location = New System.Drawing.Point(4, 38)
             Me.BudgetItemGrid.Name = "BudgetItemGrid"
             Me.BudgetItemGrid.Size = New System.Drawing.Size(708, 418)
-            Me._anchorButton.Location = New System.Drawing.Point(4, 6)
-            Me._anchorButton.Size = New System.Drawing.Size(130, 26)
-            Me._anchorButton.Text = "Add New Budget"
+            Me._btnAddBudgetItem.Location = New System.Drawing.Point(4, 6)
+            Me._btnAddBudgetItem.Size = New System.Drawing.Size(130, 26)
+            Me._btnAddBudgetItem.Text = "Add New Budget"
             Me._btnPrintItems.Location = New System.Drawing.Point(140, 6)
             Me._btnPrintItems.Size = New System.Drawing.Size(90, 26)
             Me._btnPrintItems.Text = "Print"
-            Me._btnCalendar.Location = New System.Drawing.Point(236, 6)
-            Me._btnCalendar.Size = New System.Drawing.Size(90, 26)
-            Me._btnCalendar.Text = "Pie Chart"
+            Me._btnPieChart.Location = New System.Drawing.Point(236, 6)
+            Me._btnPieChart.Size = New System.Drawing.Size(90, 26)
+            Me._btnPieChart.Text = "Pie Chart"
             Me._reportBudgetCalendarButton.Location = New System.Drawing.Point(582, 6)
             Me._reportBudgetCalendarButton.Size = New System.Drawing.Size(130, 26)
             Me._reportBudgetCalendarButton.Text = "Budget Calendar"
@@ -163,8 +163,8 @@ Namespace BudgetSwift.Startup
             Me._categoryGrid.Location = New System.Drawing.Point(4, 6)
             Me._categoryGrid.Name = "_categoryGrid"
             Me._categoryGrid.Size = New System.Drawing.Size(708, 450)
-            Me._chartTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._notesTextBox, Me._btnSaveNotes})
-            Me._chartTab.Text = "Notes"
+            Me._notesTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._notesTextBox, Me._btnSaveNotes})
+            Me._notesTab.Text = "Notes"
             Me._notesTextBox.Multiline = True
             Me._notesTextBox.Location = New System.Drawing.Point(4, 38)
             Me._notesTextBox.Size = New System.Drawing.Size(708, 418)
@@ -194,26 +194,26 @@ Namespace BudgetSwift.Startup
             Me._lblSpentTotal.Location = New System.Drawing.Point(420, 46)
             Me._lblSpentTotal.Size = New System.Drawing.Size(130, 18)
             '
-            '_reportTabControl
+            '_tasksTabControl
             '
-            Me._reportTabControl.Controls.Add(Me._reportTab)
-            Me._reportTabControl.Location = New System.Drawing.Point(570, 492)
-            Me._reportTabControl.Name = "_reportTabControl"
-            Me._reportTabControl.Size = New System.Drawing.Size(386, 100)
-            Me._reportTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._btnPersonalOps, Me._btnHelp, Me._btnReset, Me._btnClose, Me._helpLink, Me._linkHelp, Me._linkSupport})
-            Me._reportTab.Text = "Tasks"
+            Me._tasksTabControl.Controls.Add(Me._tasksTab)
+            Me._tasksTabControl.Location = New System.Drawing.Point(570, 492)
+            Me._tasksTabControl.Name = "_tasksTabControl"
+            Me._tasksTabControl.Size = New System.Drawing.Size(386, 100)
+            Me._tasksTab.Controls.AddRange(New System.Windows.Forms.Control() {Me._btnPersonalOps, Me._btnHelp, Me._btnCategoryHelp, Me._btnBudgetHelp, Me._helpLink, Me._linkHelp, Me._linkSupport})
+            Me._tasksTab.Text = "Tasks"
             Me._btnPersonalOps.Location = New System.Drawing.Point(4, 6)
             Me._btnPersonalOps.Size = New System.Drawing.Size(90, 24)
             Me._btnPersonalOps.Text = "Preferences"
             Me._btnHelp.Location = New System.Drawing.Point(98, 6)
             Me._btnHelp.Size = New System.Drawing.Size(90, 24)
             Me._btnHelp.Text = "Help Topics"
-            Me._btnReset.Location = New System.Drawing.Point(192, 6)
-            Me._btnReset.Size = New System.Drawing.Size(90, 24)
-            Me._btnReset.Text = "Category Help"
-            Me._btnClose.Location = New System.Drawing.Point(286, 6)
-            Me._btnClose.Size = New System.Drawing.Size(90, 24)
-            Me._btnClose.Text = "Budget Help"
+            Me._btnCategoryHelp.Location = New System.Drawing.Point(192, 6)
+            Me._btnCategoryHelp.Size = New System.Drawing.Size(90, 24)
+            Me._btnCategoryHelp.Text = "Category Help"
+            Me._btnBudgetHelp.Location = New System.Drawing.Point(286, 6)
+            Me._btnBudgetHelp.Size = New System.Drawing.Size(90, 24)
+            Me._btnBudgetHelp.Text = "Budget Help"
             Me._helpLink.Location = New System.Drawing.Point(4, 40)
             Me._helpLink.Size = New System.Drawing.Size(110, 18)
             Me._helpLink.Text = "Help"
@@ -275,14 +275,14 @@ Namespace BudgetSwift.Startup
             'BudgetSwift
             '
             Me.ClientSize = New System.Drawing.Size(960, 620)
-            Me.Controls.AddRange(New System.Windows.Forms.Control() {Me._mainSplitter, Me._grpSummary, Me._reportTabControl, Me.MainStatusBar})
+            Me.Controls.AddRange(New System.Windows.Forms.Control() {Me._mainSplitter, Me._grpSummary, Me._tasksTabControl, Me.MainStatusBar})
             Me.Name = "BudgetSwift"
             Me.Text = "Budget"
             Me._mainSplitter.Panel1.ResumeLayout(False)
             Me._mainSplitter.Panel2.ResumeLayout(False)
             Me._mainSplitter.ResumeLayout(False)
             Me._mainTabControl.ResumeLayout(False)
-            Me._reportTabControl.ResumeLayout(False)
+            Me._tasksTabControl.ResumeLayout(False)
             CType(Me.BudgetItemGrid, System.ComponentModel.ISupportInitialize).EndInit()
             CType(Me._categoryGrid, System.ComponentModel.ISupportInitialize).EndInit()
             Me.ResumeLayout(False)
@@ -519,9 +519,9 @@ Namespace BudgetSwift.Startup
 
         Private Sub InitializeMainForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
             FormStyling.ApplyFlatStyleToForm(Me)
-            _reportTab.BackColor = SystemColors.ControlLight
+            _tasksTab.BackColor = SystemColors.ControlLight
             _categoryTab.BackColor = SystemColors.ControlLight
-            _chartTab.BackColor = SystemColors.ControlLight
+            _notesTab.BackColor = SystemColors.ControlLight
             _budgetItemsTabPage.BackColor = SystemColors.ControlLight
 
             ' Every filter below uses m_userid, so it must hold the user's id once this dialog
@@ -547,21 +547,21 @@ Namespace BudgetSwift.Startup
             l_loading.Close()
             l_loading = Nothing
 
-            ' With an empty grid a callout points at _anchorButton; CloseNotice runs first so only
+            ' With an empty grid a callout points at _btnAddBudgetItem; CloseNotice runs first so only
             ' one callout exists at a time. Losing focus or changing tab closes it.
             If BudgetItemGrid.RowCount = 0 Then
                 CloseNotice()
-                _budgetState = New Callout(Me, _anchorButton, "Add New Budget to start")
-                _budgetState.Show()
+                _callout = New Callout(Me, _btnAddBudgetItem, "Add New Budget to start")
+                _callout.Show()
             End If
         End Sub
         ''' <summary>
         ''' Does nothing when no callout is shown.
         ''' </summary>
         Private Sub CloseNotice()
-            If _budgetState IsNot Nothing Then
-                _budgetState.Close()
-                _budgetState = Nothing
+            If _callout IsNot Nothing Then
+                _callout.Close()
+                _callout = Nothing
             End If
 
         End Sub
@@ -725,12 +725,12 @@ Namespace BudgetSwift.Startup
             AddHandler _linkHelp.LinkClicked, AddressOf OpenLink
 
             AddHandler _mainTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
-            AddHandler _reportTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
+            AddHandler _tasksTabControl.SelectedIndexChanged, AddressOf OnTabSelectionChanged
 
             AddHandler _btnHelp.Click, AddressOf ShowGeneralHelp
-            AddHandler _btnReset.Click, AddressOf ShowCategoryHelp
-            AddHandler _btnClose.Click, AddressOf ShowBudgetHelp
-            AddHandler _btnCalendar.Click, AddressOf ShowPieChart
+            AddHandler _btnCategoryHelp.Click, AddressOf ShowCategoryHelp
+            AddHandler _btnBudgetHelp.Click, AddressOf ShowBudgetHelp
+            AddHandler _btnPieChart.Click, AddressOf ShowPieChart
 
             AddHandler _allDataAdapter.RowUpdated, AddressOf DaAllRowUpdated
             AddHandler _budgetItemDataAdapter.RowUpdated, AddressOf DaBudgetItemRowUpdated

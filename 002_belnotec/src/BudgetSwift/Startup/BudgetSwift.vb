@@ -37,7 +37,7 @@ Partial Public Class BudgetSwift
 #End Region
 
     Private _isFormReady As Boolean = False
-    Private _budgetState As Callout
+    Private _callout As Callout
     Public Shared dwCookie2 As Integer
 
     ''' <summary>
@@ -111,9 +111,9 @@ Partial Public Class BudgetSwift
 
     Friend _budgetItemsTabPage As TabPage
 
-    Friend _reportTabControl As TabControl
+    Friend _tasksTabControl As TabControl
 
-    Friend _reportTab As TabPage
+    Friend _tasksTab As TabPage
 
     Private _categoryManageAdapter As SqlDataAdapter
 
@@ -159,7 +159,7 @@ Partial Public Class BudgetSwift
 
     Friend _colRemaining As DataGridViewTextBoxColumn
 
-    Friend _anchorButton As Wildgrape.Aqua.Controls.Button
+    Friend _btnAddBudgetItem As Wildgrape.Aqua.Controls.Button
 
     Friend WithEvents _reportBudgetCalendarButton As Wildgrape.Aqua.Controls.Button
 
@@ -195,7 +195,7 @@ Partial Public Class BudgetSwift
 
     Friend _colIsActive As DataGridViewCheckBoxColumn
 
-    Friend _chartTab As TabPage
+    Friend _notesTab As TabPage
 
     Friend _btnSaveNotes As Wildgrape.Aqua.Controls.Button
 
@@ -205,11 +205,11 @@ Partial Public Class BudgetSwift
 
     Private _components As System.ComponentModel.IContainer
 
-    Friend _btnCalendar As Wildgrape.Aqua.Controls.Button
+    Friend _btnPieChart As Wildgrape.Aqua.Controls.Button
 
-    Private _btnClose As Wildgrape.Aqua.Controls.Button
+    Private _btnBudgetHelp As Wildgrape.Aqua.Controls.Button
 
-    Private _btnReset As Wildgrape.Aqua.Controls.Button
+    Private _btnCategoryHelp As Wildgrape.Aqua.Controls.Button
 
     Private _linkHelp As LinkLabel
 
@@ -225,7 +225,7 @@ Partial Public Class BudgetSwift
 
     Private _helpProvider As HelpProvider
 
-    Private _btnClearFilter As Wildgrape.Aqua.Controls.Button
+    Private _btnExit As Wildgrape.Aqua.Controls.Button
 
     Private _lblSpentAmount As Label
 
@@ -364,7 +364,7 @@ Partial Public Class BudgetSwift
         ' spaces stays one token inside the connection string.
         DbConnection.ConnectionString = StringResources.LookupString(-1892272753) & delimiter & Data_Path & delimiter & StringResources.LookupString(-1892272514)
         _mainTabControl.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
-        _reportTabControl.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        _tasksTabControl.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         _grpFilters.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         _mainSplitter.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         _btnManageCategories.Anchor = AnchorStyles.Bottom
@@ -375,7 +375,7 @@ Partial Public Class BudgetSwift
         _lblProgressTrack.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         _lblBudgetTotal.Anchor = AnchorStyles.Top Or AnchorStyles.Right
         _lblSpentTotal.Anchor = AnchorStyles.Top Or AnchorStyles.Right
-        _btnClearFilter.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
+        _btnExit.Anchor = AnchorStyles.Bottom Or AnchorStyles.Left
         _applyCategoryFilterCheckBox.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         ' DataMember is cleared before the DataSource is set, so the grid binds straight to the
         ' view and not to a member of it.
@@ -397,12 +397,12 @@ Partial Public Class BudgetSwift
         _categoryFilterList.ValueMember = StringResources.LookupString(-1892276332)
         AddHandler Me.Resize, AddressOf BudgetSwiftResize
         AddHandler _reportBudgetCalendarButton.Click, AddressOf BtnReportBudgetCalendarClick
-        AddHandler _anchorButton.Click, AddressOf BtnAddBudgetItemClick
+        AddHandler _btnAddBudgetItem.Click, AddressOf BtnAddBudgetItemClick
         AddHandler _btnPersonalOps.Click, AddressOf BtnPersonalOpsClick
         AddHandler _btnPrintItems.Click, AddressOf BtnPrintItemsClick
         AddHandler _btnManageCategories.Click, AddressOf BtnManageCategoriesClick
         AddHandler _btnSaveNotes.Click, AddressOf btnSaveNotesClick
-        AddHandler _btnClearFilter.Click, AddressOf ExitApplication
+        AddHandler _btnExit.Click, AddressOf ExitApplication
         AddHandler _chkNonActiveFilter.CheckedChanged, AddressOf ChkNonActiveFilterCheckedChanged
         AddHandler _applyCategoryFilterCheckBox.CheckedChanged, AddressOf ChkApplyCategoryFilterCheckedChanged
         AddHandler _categoryFilterList.ItemCheck, AddressOf ChklstCategoryFilterItemCheck
