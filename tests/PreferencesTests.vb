@@ -111,19 +111,19 @@ Public Class PreferencesTests
     End Sub
 
     <Fact> Public Sub RowFilterJoinsCategoryAndActiveFiltersWithAnd()
-        Dim saved As String = AppConstants.FallbackText
+        Dim saved As String = AppConstants.filter_TransactionListActive
         Try
-            AppConstants.FallbackText = "Active = True"
+            AppConstants.filter_TransactionListActive = "Active = True"
             AppConstants.filter_TransactionListCategory = "Category IN(1,2)"
             Assert.Equal("Category IN(1,2) AND Active = True", AppConstants.SQL_budgetitem_filter_transactionlistdata)
-            AppConstants.FallbackText = String.Empty
+            AppConstants.filter_TransactionListActive = String.Empty
             Assert.Equal("Category IN(1,2)", AppConstants.SQL_budgetitem_filter_transactionlistdata)
             AppConstants.filter_TransactionListCategory = String.Empty
             Assert.Equal("", AppConstants.SQL_budgetitem_filter_transactionlistdata)
-            AppConstants.FallbackText = "Active = True"
+            AppConstants.filter_TransactionListActive = "Active = True"
             Assert.Equal("Active = True", AppConstants.SQL_budgetitem_filter_transactionlistdata)
         Finally
-            AppConstants.FallbackText = saved
+            AppConstants.filter_TransactionListActive = saved
             AppConstants.filter_TransactionListCategory = String.Empty
         End Try
     End Sub

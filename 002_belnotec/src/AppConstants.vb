@@ -1,9 +1,10 @@
 Public NotInheritable Class AppConstants
     Public Shared DefaultText As String = String.Empty
     ''' <summary>
-    ''' This is resolved once per process, when the class is first used.
+    ''' The active-items part of the budget items' row filter; empty while inactive items are shown.
+    ''' Its first value is resolved once per process, when the class is first used.
     ''' </summary>
-    Public Shared FallbackText As String = StringResources.LookupString(-1892271675)
+    Public Shared filter_TransactionListActive As String = StringResources.LookupString(-1892271675)
     Private Shared m_LastText As String = String.Empty
     ''' <summary>
     ''' The category part of the budget items' row filter; empty when no category filter applies.
@@ -15,10 +16,10 @@ Public NotInheritable Class AppConstants
     ''' </summary>
     Public Shared ReadOnly Property SQL_budgetitem_filter_transactionlistdata() As String
         Get
-            If filter_TransactionListCategory <> String.Empty And FallbackText <> String.Empty Then
-                Return filter_TransactionListCategory & " AND " & FallbackText
+            If filter_TransactionListCategory <> String.Empty And filter_TransactionListActive <> String.Empty Then
+                Return filter_TransactionListCategory & " AND " & filter_TransactionListActive
             End If
-            Return filter_TransactionListCategory & FallbackText
+            Return filter_TransactionListCategory & filter_TransactionListActive
         End Get
     End Property
 End Class
