@@ -102,7 +102,7 @@ Namespace BudgetSwift.Gui.Dialogs
             If (SplashForm.AutoCloseTimer.Enabled) Then SplashForm.AutoCloseTimer.Stop()
             CloseFormInternal()
         End Sub
-        Private Shared Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCloseTimer.Tick
+        Private Shared Sub AutoCloseTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCloseTimer.Tick
             SplashForm.AutoCloseTimer.Stop()
             CloseForm(True)
         End Sub
