@@ -1,4 +1,3 @@
-Imports VB = Microsoft.VisualBasic
 Imports System.Data.DataSet
 Imports System.Data.DataTable
 Imports System.Data.DataRow
@@ -8,9 +7,7 @@ Imports Wildgrape.Aqua.Controls
 Imports System.ComponentModel
 Imports VistaDB.Provider
 Imports System.Data.SqlClient
-Imports belnotec.MyDataSets
 Imports belnotec.BudgetSwift.Startup
-Imports belnotec.BudgetCalc
 Imports SharpReportCore
 Imports System.Text
 
@@ -26,12 +23,12 @@ Partial Public Class BudgetSwift
         If _applyCategoryFilterCheckBox.Checked = False Then
             Return
         End If
-        If _isFormReady Then
+        If _isCheckingItem Then
             Return
         End If
-        _isFormReady = True
+        _isCheckingItem = True
         _categoryFilterList.SetItemChecked(e.Index, Not (e.NewValue = CheckState.Unchecked))
-        _isFormReady = False
+        _isCheckingItem = False
         Call ChkApplyCategoryFilterCheckedChanged(Nothing, Nothing)
     End Sub
 #End Region
@@ -143,7 +140,6 @@ Partial Public Class BudgetSwift
     Public Sub BtnBudgetListReportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim re As New SharpReportCore.SharpReportEngine
         Dim op As New ReportParameters
-        Dim reportName As String = StringResources.LookupString(-1892270254)
 
         Call CloseNotice()
 
@@ -282,17 +278,17 @@ Partial Public Class BudgetSwift
 
 
             Dim dtCurrentValueTotal As DataTable = _budgetDataSet.Tables(0).DefaultView.ToTable
-            Dim intReportTotal As Decimal
+            Dim total As Decimal
 
             Dim drCurrentValue As DataRow
 
-            intReportTotal = CType(Nothing, Decimal)
+            total = 0
             For Each drCurrentValue In dtCurrentValueTotal.Rows
 
-                intReportTotal = intReportTotal + drCurrentValue.Item(StringResources.LookupString(-1892271626))
+                total = total + drCurrentValue.Item(StringResources.LookupString(-1892271626))
 
             Next
-            TotalAmount = intReportTotal
+            TotalAmount = total
             Return Format(TotalAmount, StringResources.LookupString(-1892276398))
         End Get
     End Property
@@ -321,9 +317,9 @@ Partial Public Class BudgetSwift
         updateload.Show()
         updateload.Refresh()
         If Not _chkNonActiveFilter.Checked Then
-            AppConstants.FallbackText = StringResources.LookupString(-1892271675)
+            AppConstants.filter_TransactionListActive = StringResources.LookupString(-1892271675)
         Else
-            AppConstants.FallbackText = String.Empty
+            AppConstants.filter_TransactionListActive = String.Empty
         End If
         _budgetItemData.GetBudgetItemTable().DefaultView.RowFilter = AppConstants.SQL_budgetitem_filter_transactionlistdata
         Call _budgetItemDataAdapter.Fill(_budgetItemData)
@@ -352,7 +348,6 @@ Partial Public Class BudgetSwift
             End If
 
             Dim re As New SharpReportEngine
-            Dim reportName As String = StringResources.LookupString(-1892270254)
 
             Dim dtOrderedReportData As DataTable = _budgetDataSet.Tables(0).DefaultView.ToTable
 
@@ -393,11 +388,11 @@ Partial Public Class BudgetSwift
                 If Not dataItem Is Nothing Then
                     dataItem.Location = New System.Drawing.Point(80, 5)
                 End If
-                Dim datadata As SharpReportCore.BaseDataItem = CType(CType(e, SharpReportCore.SectionEventArgs).Section.Items.Find("REPORTNAME"), SharpReportCore.BaseDataItem)
-                If Not datadata Is Nothing Then
-                    datadata.DrawBorder = True
-                    datadata.Location = New System.Drawing.Point(200, 5)
-                    datadata.DbValue = "REPORT NAME GOES HERE"
+                Dim reportNameItem As SharpReportCore.BaseDataItem = CType(CType(e, SharpReportCore.SectionEventArgs).Section.Items.Find("REPORTNAME"), SharpReportCore.BaseDataItem)
+                If Not reportNameItem Is Nothing Then
+                    reportNameItem.DrawBorder = True
+                    reportNameItem.Location = New System.Drawing.Point(200, 5)
+                    reportNameItem.DbValue = "REPORT NAME GOES HERE"
                 End If
                 Console.WriteLine("title ok")
             Case SharpReportCore.GlobalEnums.enmSection.ReportDetail
@@ -406,9 +401,9 @@ Partial Public Class BudgetSwift
                 Console.WriteLine("gfooter  ok")
             Case SharpReportCore.GlobalEnums.enmSection.ReportFooter
                 Console.WriteLine("report footer  ok")
-                Dim datadata As SharpReportCore.BaseDataItem = CType(CType(e, SharpReportCore.SectionEventArgs).Section.Items.Find("totalCalced"), SharpReportCore.BaseDataItem)
-                If Not datadata Is Nothing Then
-                    datadata.DbValue = ReportTotal
+                Dim totalItem As SharpReportCore.BaseDataItem = CType(CType(e, SharpReportCore.SectionEventArgs).Section.Items.Find("totalCalced"), SharpReportCore.BaseDataItem)
+                If Not totalItem Is Nothing Then
+                    totalItem.DbValue = ReportTotal
                 End If
 
         End Select
@@ -419,14 +414,14 @@ Partial Public Class BudgetSwift
 
         If _lblProgressTrack.Text = "-" Then Return
 
-        Dim lblNumericPercentValue As Decimal = CDec(Mid(_lblSpentAmount.Text, 1, _lblSpentAmount.Text.Length - 1))
-        Dim fltActualFraction As Decimal = lblNumericPercentValue / 100
-        If fltActualFraction > 1 Then
+        Dim percentValue As Decimal = CDec(Mid(_lblSpentAmount.Text, 1, _lblSpentAmount.Text.Length - 1))
+        Dim actualFraction As Decimal = percentValue / 100
+        If actualFraction > 1 Then
             _lblProgressBar.BackColor = Color.Red
             _lblProgressBar.Width = _lblProgressTrack.Width
         Else
             _lblProgressBar.BackColor = Color.Black
-            _lblProgressBar.Width = System.Convert.ToInt32(_lblProgressTrack.Width * fltActualFraction)
+            _lblProgressBar.Width = System.Convert.ToInt32(_lblProgressTrack.Width * actualFraction)
         End If
 
         Dim newpos As Point = _lblSpentAmount.Location

@@ -316,10 +316,10 @@ Namespace BudgetSwift.Startup
         Public Sub UpdateTransactionRow(ByRef da As VistaDB.Provider.VistaDBDataAdapter, ByRef dsorig As System.Data.DataSet, ByVal tableName As String)
             ' Re-entry guard: da.Update raises RowUpdated, whose handlers can reach this method
             ' again, and such a nested call returns at once.
-            Static _isLayoutPending As Boolean
+            Static isSaving As Boolean
             Dim rs As Data.DataRowState
-            If _isLayoutPending Then Exit Sub
-            _isLayoutPending = True
+            If isSaving Then Exit Sub
+            isSaving = True
 
             If dsorig.HasChanges And Not _refreshingCategories Then
                 Dim row As DataRow = Nothing
@@ -374,7 +374,7 @@ Namespace BudgetSwift.Startup
             End If
             ' Every exception is caught above, so this line runs on every path and the guard is
             ' released.
-            _isLayoutPending = False
+            isSaving = False
 
         End Sub
 
@@ -408,7 +408,7 @@ Namespace BudgetSwift.Startup
         Public Sub DgvBudgetItemCellValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
             ' Setting CurrentCell.Value and calling EndCurrentEdit raise this event again; the
             ' static flag turns that nested call away.
-            Static _isClosing As Boolean
+            Static isCommitting As Boolean
 
             Dim rowchanged As Boolean = False
 
@@ -419,19 +419,19 @@ Namespace BudgetSwift.Startup
             ' Check box and calendar cells are committed as soon as they change, not when the cell
             ' loses focus: the edited value is copied in and the row is pushed to the table.
             If BudgetItemGrid.CurrentCell.GetType.Equals(New DataGridViewCheckBoxCell().GetType) Or BudgetItemGrid.CurrentCell.GetType.Equals(New CalendarCell().GetType) Then
-                If _isClosing Then Exit Sub
-                _isClosing = True
+                If isCommitting Then Exit Sub
+                isCommitting = True
                 rowchanged = True
 
                 BudgetItemGrid.CurrentCell.Value = BudgetItemGrid.CurrentCell.EditedFormattedValue
 
                 BindingContext(BudgetItemGrid.DataSource).EndCurrentEdit()
-                _isClosing = False
+                isCommitting = False
             ElseIf BudgetItemGrid.CurrentCell.GetType.Equals(New DataGridViewComboBoxCell().GetType) Then
                 Dim cell As DataGridViewComboBoxCell = BudgetItemGrid.CurrentCell
                 Dim dr As DataRow = Nothing
-                If _isClosing Then Exit Sub
-                _isClosing = True
+                If isCommitting Then Exit Sub
+                isCommitting = True
                 rowchanged = True
 
                 For Each dr In _periodTypeData.GetTables()(0).Rows
@@ -442,7 +442,7 @@ Namespace BudgetSwift.Startup
                 Next
 
                 BindingContext(BudgetItemGrid.DataSource).EndCurrentEdit()
-                _isClosing = False
+                isCommitting = False
             End If
             m_SavingBudgetItem = False
             ' Runs after the flag is cleared, with Nothing for both arguments.
@@ -470,7 +470,7 @@ Namespace BudgetSwift.Startup
         End Sub
 
         Private Sub SaveCategoryOnRowDeleted(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
-            If Not m_UpdatingTotals And Not m_SavingBudgetItem And Not m_UpdatingTotals Then
+            If Not m_UpdatingTotals And Not m_SavingBudgetItem Then
                 BtnSaveCategoryClick(Nothing, Nothing)
             End If
         End Sub

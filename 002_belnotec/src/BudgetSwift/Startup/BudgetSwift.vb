@@ -36,7 +36,7 @@ Partial Public Class BudgetSwift
 
 #End Region
 
-    Private _isFormReady As Boolean = False
+    Private _isCheckingItem As Boolean = False
     Private _callout As Callout
     Public Shared dwCookie2 As Integer
 
@@ -561,7 +561,7 @@ Partial Public Class BudgetSwift
     ''' progress.
     ''' </summary>
     Public Sub DgvBudgetItemUserDeletedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
-        If Not m_UpdatingTotals And Not m_SavingBudgetItem And Not m_UpdatingTotals Then
+        If Not m_UpdatingTotals And Not m_SavingBudgetItem Then
             SaveBudgetItem(Nothing, Nothing)
             UpdateBudgetItems()
         End If
