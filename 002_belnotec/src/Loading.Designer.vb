@@ -27,7 +27,7 @@ Partial Class Loading
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.BackgroundImage = CType(Global.belnotec.Resources2.GetBitmap4(), System.Drawing.Image)
+        Me.BackgroundImage = CType(Global.belnotec.Resources.GetUpDescend(), System.Drawing.Image)
         Me.ClientSize = New System.Drawing.Size(292, 170)
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None

@@ -7,7 +7,7 @@ Option Explicit On
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "2.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-Friend Module Resources2
+Friend Module Resources
 
     Private resourceMan As Global.System.Resources.ResourceManager
 
@@ -18,7 +18,7 @@ Friend Module Resources2
     '''</summary>
     Friend Function GetResourceManager() As Global.System.Resources.ResourceManager
         If Object.ReferenceEquals(resourceMan, Nothing) Then
-            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("BudgetSwift.Resources", GetType(Resources2).Assembly)
+            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("BudgetSwift.Resources", GetType(Resources).Assembly)
             resourceMan = temp
         End If
         Return resourceMan
@@ -42,7 +42,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap1() As System.Drawing.Bitmap
+    Friend Function GetDownUnsort() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("down_unsort", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -50,7 +50,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap2() As System.Drawing.Bitmap
+    Friend Function GetMenu() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("menu", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -58,7 +58,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap3() As System.Drawing.Bitmap
+    Friend Function GetUpAscend() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("up_ascend", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
@@ -66,7 +66,7 @@ Friend Module Resources2
     '''<summary>
     '''  Looks up a localized resource of type System.Drawing.Bitmap.
     '''</summary>
-    Friend Function GetBitmap4() As System.Drawing.Bitmap
+    Friend Function GetUpDescend() As System.Drawing.Bitmap
         Dim obj As Object = GetResourceManager().GetObject("up_descend", resourceCulture)
         Return CType(obj, System.Drawing.Bitmap)
     End Function
