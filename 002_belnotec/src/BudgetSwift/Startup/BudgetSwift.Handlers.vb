@@ -475,119 +475,119 @@ Partial Public Class BudgetSwift
 
         Call BudgetItemGrid.Columns.Clear()
 
-        Dim dgTransactionViewColumn2 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        dgTransactionViewColumn2.HeaderText = "Transaction"
-        dgTransactionViewColumn2.ToolTipText = dataentrytip_transactionname
-        dgTransactionViewColumn2.DataPropertyName = COLNAME_TRANSACTION_NAME
-        dgTransactionViewColumn2.Frozen = True
-        dgTransactionViewColumn2.Width = 120
-        dgTransactionViewColumn2.MaxInputLength = 50
-        dgTransactionViewColumn2.Name = COLNAME_TRANSACTION_NAME
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn2)
+        Dim transactionColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+        transactionColumn.HeaderText = "Transaction"
+        transactionColumn.ToolTipText = dataentrytip_transactionname
+        transactionColumn.DataPropertyName = COLNAME_TRANSACTION_NAME
+        transactionColumn.Frozen = True
+        transactionColumn.Width = 120
+        transactionColumn.MaxInputLength = 50
+        transactionColumn.Name = COLNAME_TRANSACTION_NAME
+        Call BudgetItemGrid.Columns.Add(transactionColumn)
 
 
-        Dim dgTransactionViewColumn1 As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn
-        dgTransactionViewColumn1.HeaderText = "Annual"
-        dgTransactionViewColumn1.ToolTipText = dataentrytip_annual
-        dgTransactionViewColumn1.DataPropertyName = COLNAME_ANNUAL
-        dgTransactionViewColumn1.DefaultCellStyle.NullValue = False
-        dgTransactionViewColumn1.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgTransactionViewColumn1.Width = 45
-        dgTransactionViewColumn1.Name = COLNAME_ANNUAL
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn1)
+        Dim annualColumn As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn
+        annualColumn.HeaderText = "Annual"
+        annualColumn.ToolTipText = dataentrytip_annual
+        annualColumn.DataPropertyName = COLNAME_ANNUAL
+        annualColumn.DefaultCellStyle.NullValue = False
+        annualColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        annualColumn.Width = 45
+        annualColumn.Name = COLNAME_ANNUAL
+        Call BudgetItemGrid.Columns.Add(annualColumn)
 
-        Dim dgTransactionViewColumn0 As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn
-        dgTransactionViewColumn0.HeaderText = "Active"
-        dgTransactionViewColumn0.ToolTipText = dataentrytip_active
-        dgTransactionViewColumn0.DataPropertyName = COLNAME_ACTIVITYCODE
-        dgTransactionViewColumn0.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        dgTransactionViewColumn0.Width = 48
-        dgTransactionViewColumn0.Name = COLNAME_ACTIVITYCODE
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn0)
-
-
-        Dim dgTransactionViewColumn8 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        dgTransactionViewColumn8.HeaderText = "Target"
-        dgTransactionViewColumn8.ToolTipText = dataentrytip_initialcost
-        dgTransactionViewColumn8.DataPropertyName = COLNAME_INITIAL_COST
-        dgTransactionViewColumn8.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgTransactionViewColumn8.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
-        dgTransactionViewColumn8.Width = 106
-        dgTransactionViewColumn8.Name = COLHEADER_ACTUALCOST
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn8)
-
-        Dim dgTransactionViewColumn4 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        dgTransactionViewColumn4.HeaderText = "Actual"
-        dgTransactionViewColumn4.ToolTipText = dataentrytip_totalcurrentvalue
-        dgTransactionViewColumn4.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgTransactionViewColumn4.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
-        dgTransactionViewColumn4.ReadOnly = True
-        dgTransactionViewColumn4.DataPropertyName = StringResources.LookupString(-1892276590)
-        dgTransactionViewColumn4.Width = 134
-        dgTransactionViewColumn4.DefaultCellStyle.ForeColor = Color.Red
-        dgTransactionViewColumn4.Name = StringResources.LookupString(-1892271143)
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn4)
-
-        Dim dgTransactionViewColumn9 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        dgTransactionViewColumn9.HeaderText = COLNAME_COST_VARIANCE
-        dgTransactionViewColumn9.ToolTipText = "The difference between the budget target and actual costs"
-        dgTransactionViewColumn9.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgTransactionViewColumn9.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
-        dgTransactionViewColumn9.ReadOnly = True
-        dgTransactionViewColumn9.DataPropertyName = StringResources.LookupString(-1892276593)
-        dgTransactionViewColumn9.Width = 106
-        dgTransactionViewColumn9.DefaultCellStyle.ForeColor = Color.Red
-        dgTransactionViewColumn9.Name = StringResources.LookupString(-1892273026)
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn9)
+        Dim activeColumn As DataGridViewCheckBoxColumn = New DataGridViewCheckBoxColumn
+        activeColumn.HeaderText = "Active"
+        activeColumn.ToolTipText = dataentrytip_active
+        activeColumn.DataPropertyName = COLNAME_ACTIVITYCODE
+        activeColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        activeColumn.Width = 48
+        activeColumn.Name = COLNAME_ACTIVITYCODE
+        Call BudgetItemGrid.Columns.Add(activeColumn)
 
 
+        Dim targetColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+        targetColumn.HeaderText = "Target"
+        targetColumn.ToolTipText = dataentrytip_initialcost
+        targetColumn.DataPropertyName = COLNAME_INITIAL_COST
+        targetColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        targetColumn.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
+        targetColumn.Width = 106
+        targetColumn.Name = COLHEADER_ACTUALCOST
+        Call BudgetItemGrid.Columns.Add(targetColumn)
 
-        Dim dgTransactionViewColumn6 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
-        dgTransactionViewColumn6.HeaderText = StringResources.LookupString(-1892273085)
-        dgTransactionViewColumn6.ToolTipText = dataentrytip_paymentmethod
-        dgTransactionViewColumn6.DataPropertyName = StringResources.LookupString(-1892276642)
+        Dim actualColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+        actualColumn.HeaderText = "Actual"
+        actualColumn.ToolTipText = dataentrytip_totalcurrentvalue
+        actualColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        actualColumn.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
+        actualColumn.ReadOnly = True
+        actualColumn.DataPropertyName = StringResources.LookupString(-1892276590)
+        actualColumn.Width = 134
+        actualColumn.DefaultCellStyle.ForeColor = Color.Red
+        actualColumn.Name = StringResources.LookupString(-1892271143)
+        Call BudgetItemGrid.Columns.Add(actualColumn)
 
-        dgTransactionViewColumn6.Width = 140
-        dgTransactionViewColumn6.Name = StringResources.LookupString(-1892276642)
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn6)
-
-
-        Dim dgTransactionViewColumn3 As DataGridViewComboBoxColumn = New DataGridViewComboBoxColumn
-        dgTransactionViewColumn3.HeaderText = "Category"
-        dgTransactionViewColumn3.ToolTipText = dataentrytip_category
-
-        dgTransactionViewColumn3.Resizable = DataGridViewTriState.True
-        dgTransactionViewColumn3.SortMode = DataGridViewColumnSortMode.Automatic
-
-        dgTransactionViewColumn3.DataPropertyName = StringResources.LookupString(-1892274519)
-
-        dgTransactionViewColumn3.DataSource = Me._periodTypeData
-        dgTransactionViewColumn3.DisplayMember = TBLFIELD_PERIOD_TYPE_NAME
-        dgTransactionViewColumn3.ValueMember = StringResources.LookupString(-1892273023)
-        dgTransactionViewColumn3.Width = 120
-        dgTransactionViewColumn3.Name = StringResources.LookupString(-1892270634)
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn3)
+        Dim varianceColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+        varianceColumn.HeaderText = COLNAME_COST_VARIANCE
+        varianceColumn.ToolTipText = "The difference between the budget target and actual costs"
+        varianceColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        varianceColumn.DefaultCellStyle.Format = StringResources.LookupString(-1892271351)
+        varianceColumn.ReadOnly = True
+        varianceColumn.DataPropertyName = StringResources.LookupString(-1892276593)
+        varianceColumn.Width = 106
+        varianceColumn.DefaultCellStyle.ForeColor = Color.Red
+        varianceColumn.Name = StringResources.LookupString(-1892273026)
+        Call BudgetItemGrid.Columns.Add(varianceColumn)
 
 
-        Dim dgTransactionViewColumn7 As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
 
-        dgTransactionViewColumn7.HeaderText = "Service Date (d)"
+        Dim paymentMethodColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+        paymentMethodColumn.HeaderText = StringResources.LookupString(-1892273085)
+        paymentMethodColumn.ToolTipText = dataentrytip_paymentmethod
+        paymentMethodColumn.DataPropertyName = StringResources.LookupString(-1892276642)
 
-        dgTransactionViewColumn7.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        dgTransactionViewColumn7.ToolTipText = dataentrytip_todostartfinish
-        dgTransactionViewColumn7.DataPropertyName = COLNAME_SERVICEDATE
-        dgTransactionViewColumn7.Width = 100
-        dgTransactionViewColumn7.Name = COLNAME_SERVICEDATE
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn7)
+        paymentMethodColumn.Width = 140
+        paymentMethodColumn.Name = StringResources.LookupString(-1892276642)
+        Call BudgetItemGrid.Columns.Add(paymentMethodColumn)
 
-        Dim dgTransactionViewColumn5 As CalendarColumn = New CalendarColumn
 
-        dgTransactionViewColumn5.HeaderText = "Due Date"
-        dgTransactionViewColumn5.ToolTipText = dataentrytip_duedate
-        dgTransactionViewColumn5.DataPropertyName = StringResources.LookupString(-1892274460)
-        dgTransactionViewColumn5.Width = 130
-        dgTransactionViewColumn5.Name = StringResources.LookupString(-1892270358)
-        Call BudgetItemGrid.Columns.Add(dgTransactionViewColumn5)
+        Dim periodTypeColumn As DataGridViewComboBoxColumn = New DataGridViewComboBoxColumn
+        periodTypeColumn.HeaderText = "Category"
+        periodTypeColumn.ToolTipText = dataentrytip_category
+
+        periodTypeColumn.Resizable = DataGridViewTriState.True
+        periodTypeColumn.SortMode = DataGridViewColumnSortMode.Automatic
+
+        periodTypeColumn.DataPropertyName = StringResources.LookupString(-1892274519)
+
+        periodTypeColumn.DataSource = Me._periodTypeData
+        periodTypeColumn.DisplayMember = TBLFIELD_PERIOD_TYPE_NAME
+        periodTypeColumn.ValueMember = StringResources.LookupString(-1892273023)
+        periodTypeColumn.Width = 120
+        periodTypeColumn.Name = StringResources.LookupString(-1892270634)
+        Call BudgetItemGrid.Columns.Add(periodTypeColumn)
+
+
+        Dim serviceDateColumn As DataGridViewTextBoxColumn = New DataGridViewTextBoxColumn
+
+        serviceDateColumn.HeaderText = "Service Date (d)"
+
+        serviceDateColumn.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        serviceDateColumn.ToolTipText = dataentrytip_todostartfinish
+        serviceDateColumn.DataPropertyName = COLNAME_SERVICEDATE
+        serviceDateColumn.Width = 100
+        serviceDateColumn.Name = COLNAME_SERVICEDATE
+        Call BudgetItemGrid.Columns.Add(serviceDateColumn)
+
+        Dim dueDateColumn As CalendarColumn = New CalendarColumn
+
+        dueDateColumn.HeaderText = "Due Date"
+        dueDateColumn.ToolTipText = dataentrytip_duedate
+        dueDateColumn.DataPropertyName = StringResources.LookupString(-1892274460)
+        dueDateColumn.Width = 130
+        dueDateColumn.Name = StringResources.LookupString(-1892270358)
+        Call BudgetItemGrid.Columns.Add(dueDateColumn)
 
     End Sub
 
