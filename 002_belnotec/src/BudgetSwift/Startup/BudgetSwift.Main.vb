@@ -60,7 +60,7 @@ Namespace BudgetSwift.Startup
             Me._controlData = New System.Data.DataSet()
             Me._categoryManageData = New System.Data.DataSet()
             Me._budgetDataSet = New System.Data.DataSet()
-            Me._vistaDbConnection = New VistaDB.Provider.VistaDBConnection()
+            Me.DbConnection = New VistaDB.Provider.VistaDBConnection()
             Me._budgetItemDataAdapter = New VistaDB.Provider.VistaDBDataAdapter()
             Me._budgetItemSelectVdbCommand = New VistaDB.Provider.VistaDBCommand()
             Me._budgetItemInsertVdbCommand = New VistaDB.Provider.VistaDBCommand()
@@ -232,7 +232,6 @@ Namespace BudgetSwift.Startup
             '
             'VistaDB connection and adapters
             '
-            Me.DbConnection = Me._vistaDbConnection
             Me._budgetItemDataAdapter.SelectCommand = Me._budgetItemSelectVdbCommand
             Me._budgetItemDataAdapter.InsertCommand = Me._budgetItemInsertVdbCommand
             Me._budgetItemDataAdapter.UpdateCommand = Me._budgetItemUpdateVdbCommand

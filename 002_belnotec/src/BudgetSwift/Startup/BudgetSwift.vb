@@ -322,7 +322,6 @@ Partial Public Class BudgetSwift
     Friend WithEvents _textColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents _imageList As System.Windows.Forms.ImageList
     Friend WithEvents _btnHelp As Wildgrape.Aqua.Controls.Button
-    Friend WithEvents _vistaDbConnection As VistaDB.Provider.VistaDBConnection
     Friend WithEvents _categoryDataAdapter As VistaDB.Provider.VistaDBDataAdapter
     Friend WithEvents _categorySelectVdbCommand As VistaDB.Provider.VistaDBCommand
     Friend WithEvents _categoryDeleteVdbCommand As VistaDB.Provider.VistaDBCommand
