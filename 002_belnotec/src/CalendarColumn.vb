@@ -27,7 +27,7 @@ End Class
 Friend NotInheritable Class CalendarEditingControl
     Inherits DateTimePicker
     Implements IDataGridViewEditingControl
-    Private dataGridView1 As DataGridView
+    Private dataGridViewControl As DataGridView
     Private valueIsChanged As Boolean = False
     Private rowIndexNum As Integer
 
@@ -96,10 +96,10 @@ Friend NotInheritable Class CalendarEditingControl
 
     Property EditingControlDataGridView() As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
         Get
-            Return dataGridView1
+            Return dataGridViewControl
         End Get
         Set(ByVal value As DataGridView)
-            dataGridView1 = value
+            dataGridViewControl = value
         End Set
     End Property
 
