@@ -57,11 +57,11 @@ Partial Public Class BudgetItemWiz
         If wp.Name = "Main" Then
             ProcessMain(wp, wc)
         ElseIf RadioButton1.Checked Then
-            ProcessSplan60(wp, wc)
+            ProcessBillPages(wp, wc)
         ElseIf RadioButton2.Checked Then
             ProcessBillsPlan0(wp, wc)
         ElseIf RadioButton3.Checked Then
-            ProcessBillsPlan10(wp, wc)
+            ProcessGoalPages(wp, wc)
         End If
 
     End Sub
@@ -83,7 +83,7 @@ Partial Public Class BudgetItemWiz
     End Sub
 
 
-    Private Sub ProcessSplan60(ByVal wp As Crownwood.Magic.Controls.WizardPage, ByVal wc As Crownwood.Magic.Controls.WizardControl)
+    Private Sub ProcessBillPages(ByVal wp As Crownwood.Magic.Controls.WizardPage, ByVal wc As Crownwood.Magic.Controls.WizardControl)
 
         Select Case wp.Name
             Case String.Empty
@@ -374,7 +374,7 @@ Partial Public Class BudgetItemWiz
 
     End Sub
 
-    Private Sub ProcessBillsPlan10(ByVal wp As Crownwood.Magic.Controls.WizardPage, ByVal wc As Crownwood.Magic.Controls.WizardControl)
+    Private Sub ProcessGoalPages(ByVal wp As Crownwood.Magic.Controls.WizardPage, ByVal wc As Crownwood.Magic.Controls.WizardControl)
 
         Select Case wp.Name
             Case String.Empty
