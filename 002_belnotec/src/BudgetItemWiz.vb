@@ -143,7 +143,7 @@ Partial Public Class BudgetItemWiz
 
     ''' <summary>
     ''' Handles both bill20 choices and also fires for the one being unchecked. Both branches open
-    ''' the same pages; only the label differs. WriteDayToDand stores Day for RadioButton5 and Month
+    ''' the same pages; only the label differs. WriteDayToDay stores Day for RadioButton5 and Month
     ''' otherwise.
     ''' </summary>
     Private Sub RadioButton4_CheckedChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged, RadioButton5.CheckedChanged
@@ -220,7 +220,7 @@ Partial Public Class BudgetItemWiz
     End Sub
 
 
-    Private Sub WriteDayToDand()
+    Private Sub WriteDayToDay()
         Try
             Console.WriteLine("Writing Day to Day Document Root")
 
@@ -362,7 +362,7 @@ Partial Public Class BudgetItemWiz
         ' The Main page choice picks the writer, not the bill20 choice. RadioButton2 is hidden in
         ' the designer and writes nothing.
         If RadioButton1.Checked = True Then
-            WriteDayToDand()
+            WriteDayToDay()
         ElseIf RadioButton2.Checked = True Then
         ElseIf RadioButton3.Checked = True Then
             WriteGoalToGoal()
