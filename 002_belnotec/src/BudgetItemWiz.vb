@@ -172,7 +172,7 @@ Partial Public Class BudgetItemWiz
     ''' Next needs both descriptions non-empty, and whitespace alone counts as text. The
     ''' long-description handler applies the same rule, so either box can switch it.
     ''' </summary>
-    Private Sub txtDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShortDescription.TextChanged
+    Private Sub txtShortDescription_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShortDescription.TextChanged
         If txtShortDescription.Text <> String.Empty And txtLongDescription.Text <> String.Empty Then
             WizardControl.EnableNextButton = Crownwood.Magic.Controls.Status.Yes
         Else
@@ -188,7 +188,7 @@ Partial Public Class BudgetItemWiz
         End If
     End Sub
 
-    Private Sub txtDescription_TextChanged2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMaxAmount.TextChanged
+    Private Sub txtMaxAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMaxAmount.TextChanged
         Try
             ' And does not short-circuit, so CDbl runs even on empty text and throws; the Catch
             ' turns empty or non-numeric text into a disabled Next. The starting text "Every 60
@@ -204,7 +204,7 @@ Partial Public Class BudgetItemWiz
         End Try
     End Sub
 
-    Private Sub txtYears_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPaymentInterval.TextChanged
+    Private Sub txtPaymentInterval_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPaymentInterval.TextChanged
         Try
             ' Same rule as the amount: empty or non-numeric text throws inside CDbl, zero disables
             ' Next, any other number enables it.
