@@ -42,7 +42,7 @@ Partial Public Class BudgetCalendar
     mcEZ.Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top Or AnchorStyles.Bottom
 
     If (Me.m_Parent IsNot Nothing) Then
-      BtnMonthLoad()
+      LoadMonthDates()
     End If
   End Sub
 
@@ -54,7 +54,7 @@ Partial Public Class BudgetCalendar
   ''' <remarks></remarks>
   Private Sub mcMonthChanged(ByVal sender As System.Object, ByVal e As Pabo.Calendar.MonthChangedEventArgs)
     If (Me.m_Parent IsNot Nothing) Then
-      BtnMonthLoad()
+      LoadMonthDates()
     End If
   End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class BudgetCalendar
   ''' <summary>
   ''' Replaces the previous month's date items with the budgets due in the active month
   ''' </summary>
-  Private Sub BtnMonthLoad()
+  Private Sub LoadMonthDates()
     ClearMonthDates()
     Dim dtRef As New DateTime(mcEZ.ActiveMonth.Year, mcEZ.ActiveMonth.Month, 1)
     Dim dates(BudgetCalc.GetLastDayofMonth(dtRef) - 1) As Pabo.Calendar.DateItem
