@@ -148,7 +148,7 @@ Partial Public Class BudgetCalendar
 #Region "Events"
   
 	Private Sub BtnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
-		System.Windows.Forms.Help.ShowHelp(Me, "BudgetSwift.chm", HelpNavigator.Topic, CType("help/HowDoesTheBudgeTOOLWork.htm", Object))
+		System.Windows.Forms.Help.ShowHelp(Me, "BudgetSwift.chm", HelpNavigator.Topic, "help/HowDoesTheBudgeTOOLWork.htm")
 	End Sub
 	
 	Private Sub BtnPrintClick(ByVal sender As Object, ByVal e As EventArgs)
