@@ -1,6 +1,6 @@
 Public Class PieChart
     Public m_Parent As belnotec.BudgetSwift.Startup.BudgetSwift
-    Private m_ZoomMgr As RadialChart
+    Private m_Chart As RadialChart
     Private m_dsBudgetItemTemp As DataSet = Nothing
     Private m_strSQL As String = String.Empty
 
@@ -10,7 +10,7 @@ Public Class PieChart
 
         'Add any initialization after the InitializeComponent() call
 
-        m_ZoomMgr = New RadialChart
+        m_Chart = New RadialChart
         AddHandler Load, AddressOf PieChartLoad
         AddHandler picChart.MouseMove, AddressOf PicChartMouseMove
         AddHandler btnSavePic_.Click, AddressOf BtnSavePicClick
@@ -37,17 +37,17 @@ Public Class PieChart
     End Sub
 
     Private Sub m_UpdatePieChart(ByVal strSQL As String)
-        Me.m_ZoomMgr.Reset()
+        Me.m_Chart.Reset()
         For Each rwView As DataRowView In Me.m_dsBudgetItemTemp.Tables(0).DefaultView
             ' RadialChart reads each value as whole-number text.
-            Me.m_ZoomMgr.AddEntry(CStr(rwView("ShortDescription")), CLng(rwView("InstalmentAmount")).ToString)
+            Me.m_Chart.AddEntry(CStr(rwView("ShortDescription")), CLng(rwView("InstalmentAmount")).ToString)
         Next
-        Me.m_ZoomMgr.Render(picChart)
+        Me.m_Chart.Render(picChart)
     End Sub
 
     Private Sub PicChartMouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
         ' While a button is held the picture keeps the mouse, so the point can lie outside it.
-        If picChart.ClientRectangle.Contains(e.Location) Then m_ZoomMgr.UpdateHover(e.X, e.Y, picChart)
+        If picChart.ClientRectangle.Contains(e.Location) Then m_Chart.UpdateHover(e.X, e.Y, picChart)
     End Sub
 
     Private Sub BtnSavePicClick(ByVal sender As Object, ByVal e As EventArgs)
