@@ -23,7 +23,7 @@ Partial Class PieChart
         Me.picChart = New System.Windows.Forms.PictureBox()
         Me.btnSavePic_ = New Wildgrape.Aqua.Controls.Button()
         Me._imageList = New System.Windows.Forms.ImageList(Me.components)
-        Me.btnResetZoom_ = New Wildgrape.Aqua.Controls.Button()
+        Me.btnClose_ = New Wildgrape.Aqua.Controls.Button()
         Me._grpCategories = New System.Windows.Forms.GroupBox()
         Me._lstCategories = New System.Windows.Forms.CheckedListBox()
         Me._chkShowLabels = New System.Windows.Forms.CheckBox()
@@ -72,18 +72,18 @@ Partial Class PieChart
         Me._imageList.Images.SetKeyName(12, "")
         Me._imageList.Images.SetKeyName(13, "Report.bmp")
         '
-        'btnResetZoom_
+        'btnClose_
         '
-        Me.btnResetZoom_.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnResetZoom_.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.btnResetZoom_.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnResetZoom_.ImageIndex = 7
-        Me.btnResetZoom_.ImageList = Me._imageList
-        Me.btnResetZoom_.Location = New System.Drawing.Point(3, 322)
-        Me.btnResetZoom_.Name = "btnResetZoom_"
-        Me.btnResetZoom_.Size = New System.Drawing.Size(66, 30)
-        Me.btnResetZoom_.TabIndex = 19
-        Me.btnResetZoom_.Text = "Close"
+        Me.btnClose_.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnClose_.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnClose_.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnClose_.ImageIndex = 7
+        Me.btnClose_.ImageList = Me._imageList
+        Me.btnClose_.Location = New System.Drawing.Point(3, 322)
+        Me.btnClose_.Name = "btnClose_"
+        Me.btnClose_.Size = New System.Drawing.Size(66, 30)
+        Me.btnClose_.TabIndex = 19
+        Me.btnClose_.Text = "Close"
         '
         '_grpCategories
         '
@@ -137,7 +137,7 @@ Partial Class PieChart
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(473, 358)
         Me.Controls.Add(Me._grpCategories)
-        Me.Controls.Add(Me.btnResetZoom_)
+        Me.Controls.Add(Me.btnClose_)
         Me.Controls.Add(Me.btnSavePic_)
         Me.Controls.Add(Me.picChart)
         Me.Name = "PieChart"
@@ -152,7 +152,7 @@ Partial Class PieChart
     Friend _chkShowLabels As System.Windows.Forms.CheckBox
     Friend _lstCategories As System.Windows.Forms.CheckedListBox
     Friend _grpCategories As System.Windows.Forms.GroupBox
-    Private btnResetZoom_ As Wildgrape.Aqua.Controls.Button
+    Private btnClose_ As Wildgrape.Aqua.Controls.Button
     Friend _imageList As System.Windows.Forms.ImageList
     Private btnSavePic_ As Wildgrape.Aqua.Controls.Button
     Private picChart As System.Windows.Forms.PictureBox
