@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 
 Public NotInheritable Class RadialChart
     <DllImport("gdi32.dll", EntryPoint:="BitBlt", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Private Shared Function BitBlt(ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer, ByVal p3 As Integer, ByVal p4 As Integer, ByVal p5 As IntPtr, ByVal p6 As Integer, ByVal p7 As Integer, ByVal p8 As Integer) As Boolean
+    Private Shared Function BitBlt(ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Boolean
     End Function
 
     Private bmpBack, bmpMaster, bmpLabel As Bitmap
