@@ -78,7 +78,7 @@ Public NotInheritable Class RadialChart
         Dim SngAngle As Single
         Dim SngTextHeight, SngLabelHeight, SngLabelWidth As Integer
 
-        Dim myValues As Array = SortArray(mySeriesValue.ToArray)
+        Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
 
         If bmpBack IsNot Nothing Then bmpBack.Dispose()
         If bmpMaster IsNot Nothing Then bmpMaster.Dispose()
@@ -293,7 +293,7 @@ Public NotInheritable Class RadialChart
 
     Private Function ShowHotAreaOpti(ByVal X As Integer, ByVal Y As Integer, ByVal PbxSource As PictureBox) As Integer
         Dim PrcArray As Integer
-        Dim myValues As Array = SortArray(mySeriesValue.ToArray)
+        Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
         Dim ConsHeight, ConsWidth As Integer
         Dim GFX As Graphics
         Dim ConsBorder As Double
@@ -397,7 +397,7 @@ Public NotInheritable Class RadialChart
 
         Dim PrcArray As Integer
         'get values
-        Dim myValues As Array = SortArray(mySeriesValue.ToArray)
+        Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
 
         Dim ConsHeight, ConsWidth As Integer
         Dim GFX As Graphics
@@ -527,7 +527,7 @@ Public NotInheritable Class RadialChart
     ''' entries give n+1 boundaries and slice k spans boundary k to k+1. For values 1, 1, 2 the
     ''' result is 0, 90, 180, 360. With no entries the result is just {0} and nothing is drawn.
     ''' </summary>
-    Private Function SortArray(ByVal inputvalues As Array) As Array
+    Private Function ToSliceBoundaries(ByVal inputvalues As Array) As Array
 
         Dim degree As Short
         Dim result As New ArrayList
