@@ -107,7 +107,7 @@ Public NotInheritable Class RadialChart
         'calculate pie width percentage
         PieWidthPercent = 0.625
         ' Example: a 400 x 300 box gives IcnPieHeight 180, PieDiameter 250, ConsX 75,
-        ' ConsYDistance 60, PieHeight 140, PieWidth 230 and PieRatio about 0.61. ShowHotAreaOpti
+        ' ConsYDistance 60, PieHeight 140, PieWidth 230 and PieRatio about 0.61. FindHotArea
         ' and ShowHotArea repeat this layout and must match it to find the same slice positions.
         PieDiameter = ConsWidth * PieWidthPercent
 
@@ -277,7 +277,7 @@ Public NotInheritable Class RadialChart
     ''' outline, then ShowHotArea builds a new one and presents again.
     ''' </summary>
     Public Function UpdateHover(ByVal X As Integer, ByVal Y As Integer, ByRef PbxSource As PictureBox) As Integer
-        Dim H As Integer = ShowHotAreaOpti(X, Y, PbxSource)
+        Dim H As Integer = FindHotArea(X, Y, PbxSource)
         'if hot area is diffrent than last hot area..
         If Not H = myOldHot Then
             'refresh the display
@@ -291,7 +291,7 @@ Public NotInheritable Class RadialChart
         Return H
     End Function
 
-    Private Function ShowHotAreaOpti(ByVal X As Integer, ByVal Y As Integer, ByVal PbxSource As PictureBox) As Integer
+    Private Function FindHotArea(ByVal X As Integer, ByVal Y As Integer, ByVal PbxSource As PictureBox) As Integer
         Dim PrcArray As Integer
         Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
         Dim ConsHeight, ConsWidth As Integer
