@@ -66,7 +66,7 @@ Public NotInheritable Class RadialChart
         Dim PieHeightPercent, PieWidthPercent, PounterSngl, PieRatio As Single
         Dim ConsX, LastLabelY, ConsLabelDistance, PieHeight, IcnPieHeight, PieX, PieY, Counter, PieWidth, PieDiameter As Integer
         Dim AngleRad As Double
-        Dim StartAngle As Short
+        Dim SliceCount As Short
         Dim Radius, ConsDegree, LineStartX, LineStartY, TextX, TextY, ConsYDistance As Integer
         Dim ClrDark As Color
         Dim OuterDistance, LineGap, ConsHeightDistance As Double
@@ -129,9 +129,8 @@ Public NotInheritable Class RadialChart
             PieRatio = 1
         End If
 
-        'pie chart Degree travel pointer
-        StartAngle = 0
-        StartAngle = 0
+        'count of slices drawn, which picks the colour
+        SliceCount = 0
 
         'Draw back image
         For Counter = myValues.GetLowerBound(0) To myValues.GetUpperBound(0) - 1
@@ -142,9 +141,9 @@ Public NotInheritable Class RadialChart
 
                 AngleRad = PrcArray / (180 / Math.PI)
 
-                ' Cycles through only the first 14 colours (Mod 14). StartAngle counts drawn
+                ' Cycles through only the first 14 colours (Mod 14). SliceCount counts drawn
                 ' slices, so a skipped zero-width entry does not use up a colour.
-                clrNumber = StartAngle Mod (PieColors.Length - 1)
+                clrNumber = SliceCount Mod (PieColors.Length - 1)
 
                 ClrDark = Darken(PieColors(clrNumber))
 
@@ -157,7 +156,7 @@ Public NotInheritable Class RadialChart
 
                 GFXBack.FillPie(New SolidBrush(ClrDark), PieX, PieY, PieWidth, PieHeight, myValues(Counter), myValues(Counter + 1) - myValues(Counter))
 
-                StartAngle += 1
+                SliceCount += 1
 
                 GFX.FillPie(New SolidBrush(PieColors(clrNumber)), PieX, PieY, PieWidth, PieHeight, myValues(Counter), myValues(Counter + 1) - myValues(Counter))
             End If
