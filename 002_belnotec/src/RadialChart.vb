@@ -531,11 +531,11 @@ Public NotInheritable Class RadialChart
         Dim degree As Short
         Dim result As New ArrayList
         result.Add(0)
-        Dim temprtn As Long
+        Dim total As Long
 
         'get all values and cal. total
         For Each objTemp As Object In inputvalues
-            temprtn += Convert.ToInt64(objTemp.ToString)
+            total += Convert.ToInt64(objTemp.ToString)
         Next
 
         'cal. degrees
@@ -544,7 +544,7 @@ Public NotInheritable Class RadialChart
             ' 360: seven equal values end at 357. Each value must be whole-number text, or
             ' Convert.ToInt64 throws. If the total is zero this division has no number result and
             ' the conversion to Short throws.
-            degree += Convert.ToInt64(objValue.ToString) / temprtn * 360
+            degree += Convert.ToInt64(objValue.ToString) / total * 360
             result.Add(degree)
         Next
 
