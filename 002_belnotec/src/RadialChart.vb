@@ -567,8 +567,7 @@ Public NotInheritable Class RadialChart
         If RE < 0 Then RE = 0
         If GR < 0 Then GR = 0
         If BL < 0 Then BL = 0
-        Dim Colx As Color = Color.FromArgb(Col.A, RE, GR, BL)
-        Return Colx
+        Return Color.FromArgb(Col.A, RE, GR, BL)
     End Function
 
     'End of class
