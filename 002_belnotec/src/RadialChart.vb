@@ -19,12 +19,12 @@ Public NotInheritable Class RadialChart
         ' Pairs each angle from 270 down to 90 with its mirror above 270, so 270 goes with 271 and
         ' 269 with 272. At 90 the mirror 451 wraps to 90 and is skipped as a duplicate.
         For i = 270 To 90 Step -1
-            hoot.Add(i)
+            mirroredAngles.Add(i)
             'for other side 
             d = 270 + (270 - i) + 1
             d = d Mod 361
             If Not d = i Then
-                hoot.Add(d)
+                mirroredAngles.Add(d)
             End If
 
         Next
@@ -33,7 +33,7 @@ Public NotInheritable Class RadialChart
     End Sub
 
     Dim PieColors() As Color = {Color.Blue, Color.Green, Color.Cyan, Color.Red, Color.Magenta, Color.Yellow, Color.BlueViolet, Color.Orange, Color.LightBlue, Color.LightGreen, Color.LightCyan, Color.Pink, Color.Maroon, Color.LightYellow, Color.SkyBlue}
-    Dim hoot As New ArrayList
+    Dim mirroredAngles As New ArrayList
 
     ''' <summary>
     ''' Setting myOldHot to -1 makes the next hover redraw. The bitmaps from the last Render are
