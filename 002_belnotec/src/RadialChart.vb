@@ -57,7 +57,7 @@ Public NotInheritable Class RadialChart
     End Sub
 
     Public Sub Render(ByRef PbxSource As PictureBox)
-        Dim PrcArray As Integer
+        Dim MidAngle As Integer
         Dim ConsHeight, ConsWidth As Integer
         Dim GFX, GFXBack, GFXLabel As Graphics
         Dim ConsBorder As Double
@@ -137,9 +137,9 @@ Public NotInheritable Class RadialChart
             ' Equal boundaries mean a zero value and no slice is filled for it. Counter still
             ' indexes mySeriesName, so names stay matched to values by position.
             If myValues(Counter + 1) <> myValues(Counter) Then
-                PrcArray = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
+                MidAngle = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
 
-                AngleRad = PrcArray / (180 / Math.PI)
+                AngleRad = MidAngle / (180 / Math.PI)
 
                 ' Cycles through only the first 14 colours (Mod 14). SliceCount counts drawn
                 ' slices, so a skipped zero-width entry does not use up a colour.
@@ -182,9 +182,9 @@ Public NotInheritable Class RadialChart
 
             If myValues(Counter + 1) <> myValues(Counter) Then
 
-                PrcArray = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
+                MidAngle = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
 
-                AngleRad = PrcArray / (180 / Math.PI)
+                AngleRad = MidAngle / (180 / Math.PI)
 
                 '//line
 
@@ -291,7 +291,7 @@ Public NotInheritable Class RadialChart
     End Function
 
     Private Function FindHotArea(ByVal X As Integer, ByVal Y As Integer, ByVal PbxSource As PictureBox) As Integer
-        Dim PrcArray As Integer
+        Dim MidAngle As Integer
         Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
         Dim ConsHeight, ConsWidth As Integer
         Dim GFX As Graphics
@@ -355,9 +355,9 @@ Public NotInheritable Class RadialChart
             If myValues(Counter + 1) <> myValues(Counter) Then
 
                 'degree calculation of value
-                PrcArray = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
+                MidAngle = myValues(Counter) + (myValues(Counter + 1) - myValues(Counter)) / 2
 
-                AngleRad = PrcArray / (180 / Math.PI)
+                AngleRad = MidAngle / (180 / Math.PI)
 
                 PieX = Convert.ToInt32(ConsBorder * (Math.Cos(AngleRad) * PounterSngl)) + ConsBorder + ConsX
                 PieY = Convert.ToInt32(ConsBorder * (Math.Sin(AngleRad) * PieRatio)) + ConsBorder + ConsYDistance
@@ -394,7 +394,7 @@ Public NotInheritable Class RadialChart
         'copy the visible one
         bmpFore = CType(bmpMaster.Clone, Bitmap)
 
-        Dim PrcArray As Integer
+        Dim MidAngle As Integer
         'get values
         Dim myValues As Array = ToSliceBoundaries(mySeriesValue.ToArray)
 
@@ -450,10 +450,10 @@ Public NotInheritable Class RadialChart
         X = HotArea
 
         'this should give me the pie angle of the middle of the current pie slice area  
-        PrcArray = myValues(X) + (myValues(X + 1) - myValues(X)) / 2
+        MidAngle = myValues(X) + (myValues(X + 1) - myValues(X)) / 2
 
         'convert to radians
-        AngleRad = PrcArray / ((360 / 2) / Math.PI)
+        AngleRad = MidAngle / ((360 / 2) / Math.PI)
 
         PieX = Convert.ToInt32(ConsBorder * (Math.Cos(AngleRad) * PounterSngl)) + ConsBorder + ConsX
         PieY = Convert.ToInt32(ConsBorder * (Math.Sin(AngleRad) * PieRatio)) + ConsBorder + ConsYDistance
