@@ -20,8 +20,8 @@ Public NotInheritable Class TabRenderer
   Public Shared Function CreateTabPath(ByVal Style As TabStyle) As System.Drawing.Drawing2D.GraphicsPath
     Dim bmp As Bitmap
     Dim ButtonRectSize As Size
-    Dim TooyBrush As SolidBrush
-    Dim TooyColor As Color
+    Dim FillBrush As SolidBrush
+    Dim FillColor As Color
     Dim h, w, iDelta, iDelta2 As Integer
     Dim iRad As Single
     Dim p() As Point
@@ -79,26 +79,26 @@ Public NotInheritable Class TabRenderer
 
       'Set colour of liner round area
       If Style.IsActive Then
-        TooyColor = Style.ActiveColor
+        FillColor = Style.ActiveColor
       Else
-        TooyColor = Style.BaseColor
+        FillColor = Style.BaseColor
       End If
 
-      'Set the Tooy area colour
-      TooyBrush = New SolidBrush(TooyColor)
+      'Set the fill colour
+      FillBrush = New SolidBrush(FillColor)
 
       'Close all figures
       Node.CloseAllFigures()
 
-      'Fill the Tooy area
-      g.FillPath(TooyBrush, Node)
+      'Fill the tab area
+      g.FillPath(FillBrush, Node)
 
-      'Dispose of tooybrush
-      TooyBrush.Dispose()
+      'Dispose of the fill brush
+      FillBrush.Dispose()
       'Draw Border
       If Style.ShowOutline Then
         Dim pen As Pen = New Pen(Style.OutlineColor, 1)
-        Dim pen1 As Pen = New Pen(TooyColor, 1)
+        Dim pen1 As Pen = New Pen(FillColor, 1)
         g.DrawPath(pen, Node)
 
         g.DrawLine(pen1, rectInvis.Left + 1, rectInvis.Top, rectInvis.Width + (BorderRectLeft - 1), rectInvis.Top)
