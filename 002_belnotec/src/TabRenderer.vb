@@ -22,7 +22,7 @@ Public NotInheritable Class TabRenderer
     Dim ButtonRectSize As Size
     Dim FillBrush As SolidBrush
     Dim FillColor As Color
-    Dim h, w, iDelta, iDelta2 As Integer
+    Dim h, w As Integer
     Dim iRad As Single
     Dim p() As Point
     Dim Node As New System.Drawing.Drawing2D.GraphicsPath
@@ -45,9 +45,6 @@ Public NotInheritable Class TabRenderer
     h = Style.Height
     BorderRectRight = Convert.ToInt32(w - (BorderRectLeft + ButtonRectSize.Width))
     BorderRectBottom = Convert.ToInt32(h - (BorderRectTop + ButtonRectSize.Height))
-
-    iDelta = Convert.ToInt32(w - BorderRectRight)
-    iDelta2 = Convert.ToInt32(h - BorderRectBottom)
 
     iRad = 90
 
