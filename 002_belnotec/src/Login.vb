@@ -33,7 +33,7 @@ Public Class Login
 
         vdbconnection = m_Parent.DbConnection
 
-        Dim lleid As Integer
+        Dim userCount As Integer
         Me.Refresh()
 
         objFrmLoading.Show()
@@ -44,13 +44,13 @@ Public Class Login
 
         vdbCMD.CommandText = "SELECT COUNT(*) FROM BUDGETSWIFT_USERS"
 
-        lleid = vdbCMD.ExecuteScalar
+        userCount = vdbCMD.ExecuteScalar
         vdbconnection.Close()
 
         objFrmLoading.Close()
         objFrmLoading = Nothing
 
-        If lleid = 0 Then
+        If userCount = 0 Then
 
             NewUserCallout()
 
@@ -207,7 +207,6 @@ Public Class Login
             Dim vdbconnection As VistaDB.Provider.VistaDBConnection = m_Parent.DbConnection
             Dim vdbParameter As New VistaDB.Provider.VistaDBParameter("@Password", cryptCom.Encrypt(Me.txtPassword.Text))
             Dim vdbUserParameter As New VistaDB.Provider.VistaDBParameter("@UserName", Me.txtUserName.Text)
-            Dim i As Integer
 
             Try
                 If vdbconnection.State <> ConnectionState.Open Then vdbconnection.Open()
@@ -219,7 +218,7 @@ Public Class Login
                 vdbCMD.CommandText = "INSERT INTO BUDGETSWIFT_USERS (USERNAME, PASSWORD) " & _
                 "VALUES (@UserName, @Password)"
 
-                i = vdbCMD.ExecuteNonQuery
+                vdbCMD.ExecuteNonQuery()
                 vdbconnection.Close()
 
                 BtnOKClick(Nothing, Nothing)
