@@ -170,11 +170,11 @@ Public Class UserPreferences
         Dim icode As Integer
 
         'encrypt password
-        Dim ed As New TripleDesCipher
+        Dim cipher As New TripleDesCipher
         Dim cmd1 As New VistaDBCommand
         Dim cn1 As VistaDBConnection = m_Parent.DbConnection
 
-        Dim pname As New VistaDBParameter("@password", ed.Encrypt(txtPassword.Text))
+        Dim ppassword As New VistaDBParameter("@password", cipher.Encrypt(txtPassword.Text))
         Dim puser As New VistaDBParameter("@id_autokey", m_Parent.m_userid)
 
         If cn1.State <> ConnectionState.Open Then cn1.Open()
@@ -183,7 +183,7 @@ Public Class UserPreferences
             .Connection = cn1
 
             .Parameters.Clear()
-            .Parameters.Add(pname)
+            .Parameters.Add(ppassword)
             .Parameters.Add(puser)
 
             'validate password present before trying to change it
@@ -194,14 +194,14 @@ Public Class UserPreferences
                 'pass was present - ensure new entries match
                 If txtNewPassword.Text = txtConfirmNewtextBox.Text Then
                     'new password is valid 
-                    pname = New VistaDBParameter("@password", ed.Encrypt(txtNewPassword.Text))
+                    ppassword = New VistaDBParameter("@password", cipher.Encrypt(txtNewPassword.Text))
                     puser = New VistaDBParameter("@id_autokey", m_Parent.m_userid)
                     If cn1.State <> ConnectionState.Open Then cn1.Open()
 
                     .Connection = cn1
 
                     .Parameters.Clear()
-                    .Parameters.Add(pname)
+                    .Parameters.Add(ppassword)
                     .Parameters.Add(puser)
 
                     .CommandText = "UPDATE password SET [password] = @password WHERE id_autokey = @id_autokey"
