@@ -116,7 +116,6 @@ Public Class UserPreferences
             End If
 
 
-            Dim icode As Integer
             Dim cmd1 As New VistaDBCommand
             Dim cn1 As VistaDBConnection = m_Parent.DbConnection
 
@@ -140,7 +139,7 @@ Public Class UserPreferences
 
                 .CommandText = "UPDATE aaeuser SET UserName = @UserName,paymilestone=@paymilestone,payperiod=@payperiod,minimumamount=@minimumamount WHERE id_autokey = @id_autokey"
 
-                icode = CInt(.ExecuteScalar)
+                .ExecuteScalar()
 
             End With
 
@@ -167,8 +166,6 @@ Public Class UserPreferences
     End Sub
 
     Public Sub BtnChangePasswordClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim icode As Integer
-
         'encrypt password
         Dim cipher As New TripleDesCipher
         Dim cmd1 As New VistaDBCommand
@@ -206,7 +203,7 @@ Public Class UserPreferences
 
                     .CommandText = "UPDATE password SET [password] = @password WHERE id_autokey = @id_autokey"
 
-                    icode = .ExecuteNonQuery
+                    .ExecuteNonQuery()
 
                     MessageBox.Show("Password has been successfully modified")
                 Else
