@@ -91,7 +91,6 @@ Public Class UserPreferences
 
         Dim saved As Boolean = False
         Try
-            Dim adb As DataTable
             Dim dr As DataRow
 
             If m_Parent.pDsUserSpecific1.GetUserSpecificTable().DefaultView.ToTable.Rows.Count = 0 Then
@@ -105,9 +104,7 @@ Public Class UserPreferences
 
                 m_Parent.pDsUserSpecific1.GetUserSpecificTable().Rows.Add(dr)
 
-                adb = CType(m_Parent.pDsUserSpecific1.GetUserSpecificTable().GetChanges, DataTable)
-
-                m_Parent.pDaUserSpecific.Update(adb)
+                m_Parent.pDaUserSpecific.Update(m_Parent.pDsUserSpecific1.GetUserSpecificTable().GetChanges)
 
                 m_Parent.pDsUserSpecific1.AcceptChanges()
 
