@@ -39,7 +39,7 @@ Partial Class UserPreferences
     Private Label1 As System.Windows.Forms.Label
     Private GroupBox4 As System.Windows.Forms.GroupBox
     Friend _amountTextBox As System.Windows.Forms.TextBox
-    Private Label9 As System.Windows.Forms.Label
+    Private lblCurrencySymbol As System.Windows.Forms.Label
     Friend _amountLabel As System.Windows.Forms.Label
     Private GroupBox6 As System.Windows.Forms.GroupBox
     Private GroupBox5 As System.Windows.Forms.GroupBox
@@ -65,7 +65,7 @@ Partial Class UserPreferences
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
         Me.GroupBox5 = New System.Windows.Forms.GroupBox
-        Me.Label9 = New System.Windows.Forms.Label
+        Me.lblCurrencySymbol = New System.Windows.Forms.Label
         Me._amountTextBox = New System.Windows.Forms.TextBox
         Me._amountLabel = New System.Windows.Forms.Label
         Me.GroupBox4 = New System.Windows.Forms.GroupBox
@@ -196,7 +196,7 @@ Partial Class UserPreferences
         '
         'GroupBox5
         '
-        Me.GroupBox5.Controls.Add(Me.Label9)
+        Me.GroupBox5.Controls.Add(Me.lblCurrencySymbol)
         Me.GroupBox5.Controls.Add(Me._amountTextBox)
         Me.GroupBox5.Controls.Add(Me._amountLabel)
         Me.GroupBox5.Location = New System.Drawing.Point(294, 61)
@@ -206,14 +206,14 @@ Partial Class UserPreferences
         Me.GroupBox5.TabStop = False
         Me.GroupBox5.Text = "Minimum Balance"
         '
-        'Label9
+        'lblCurrencySymbol
         '
-        Me.Label9.Location = New System.Drawing.Point(196, 25)
-        Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(26, 23)
-        Me.Label9.TabIndex = 12
-        Me.Label9.Text = "$"
-        Me.Label9.TextAlign = System.Drawing.ContentAlignment.TopRight
+        Me.lblCurrencySymbol.Location = New System.Drawing.Point(196, 25)
+        Me.lblCurrencySymbol.Name = "lblCurrencySymbol"
+        Me.lblCurrencySymbol.Size = New System.Drawing.Size(26, 23)
+        Me.lblCurrencySymbol.TabIndex = 12
+        Me.lblCurrencySymbol.Text = "$"
+        Me.lblCurrencySymbol.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
         '_amountTextBox
         '

@@ -16,7 +16,7 @@ Public Class UserPreferences
         'Add any initialization after the InitializeComponent() call
 
         'currency label takes its symbol from the global environment
-        Label9.Text = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencySymbol
+        lblCurrencySymbol.Text = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencySymbol
         AddHandler btnChangePassword.Click, AddressOf Me.BtnChangePasswordClick
         AddHandler btnOK.Click, AddressOf Me.BtnOKClick
         AddHandler Load, AddressOf Me.UserPreferencesLoad
