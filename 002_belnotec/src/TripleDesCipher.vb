@@ -30,19 +30,19 @@ Public NotInheritable Class TripleDesCipher
       Dim cryptStream As CryptoStream
       Dim descsp As TripleDESCryptoServiceProvider
       Dim encryptor As ICryptoTransform
-      Dim bytTest() As Byte
+      Dim bytIn() As Byte
       Dim byteOut() As Byte
       
       Dim conv As New System.Text.UTF8Encoding()
       
-      bytTest = conv.GetBytes(msg)
+      bytIn = conv.GetBytes(msg)
       descsp = New TripleDESCryptoServiceProvider
 
       encryptor = descsp.CreateEncryptor(mbytKey, mbytIV)
       memStream = New MemoryStream
       cryptStream = New CryptoStream(memStream, encryptor, CryptoStreamMode.Write)
 
-      cryptStream.Write(bytTest, 0, bytTest.Length)
+      cryptStream.Write(bytIn, 0, bytIn.Length)
       cryptStream.FlushFinalBlock()
 
       memStream.Position = 0
@@ -63,7 +63,6 @@ Public NotInheritable Class TripleDesCipher
       Dim descsp As TripleDESCryptoServiceProvider
       Dim decryptor As ICryptoTransform
       Dim byteOut() As Byte
-      Dim convThree As New System.Text.UTF8Encoding()
       Dim conv As New System.Text.UTF8Encoding()
 
       descsp = New TripleDESCryptoServiceProvider
