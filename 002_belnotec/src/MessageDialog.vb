@@ -1,20 +1,20 @@
 Partial Public NotInheritable Class Callout
 
     Private m_Context As Form
-    Private m_currentObj As Control
+    Private m_Target As Control
     Private m_dx As Integer
     Private m_dy As Integer
 
-    Public Sub New(ByVal objSource As Form, ByVal frmDestination As Object, ByVal Title As String)
+    Public Sub New(ByVal objSource As Form, ByVal ctlTarget As Object, ByVal Message As String)
         MyBase.New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         'copy control
         Me.CopyControl(objSource)
-        ' frmDestination must be a Control or Nothing. Any other type makes CType throw
+        ' ctlTarget must be a Control or Nothing. Any other type makes CType throw
         ' InvalidCastException.
-        Me.m_currentObj = CType(frmDestination, Control)
-        Me.MessageLabel.Text = Title
+        Me.m_Target = CType(ctlTarget, Control)
+        Me.MessageLabel.Text = Message
         Me.InitializeDragDrop()
 
     End Sub
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class Callout
         style.Height = Me.MessageLabel.Height + 20
         Me.Size = New Size(style.Width, style.Height + 40)
         Me.Region = New Region(TabRenderer.CreateTabPath(style))
-        Me.Location = m_currentObj.PointToScreen(New Point(m_currentObj.Width \ 2, 0)) - New Size(10, style.Height + 40)
+        Me.Location = m_Target.PointToScreen(New Point(m_Target.Width \ 2, 0)) - New Size(10, style.Height + 40)
     End Sub
 
 End Class
