@@ -21,7 +21,7 @@ Partial Class CategorySelectForm
         Me.components = New System.ComponentModel.Container()
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.lstCondition1 = New System.Windows.Forms.ListBox()
+        Me.lstCategories = New System.Windows.Forms.ListBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.lstField = New System.Windows.Forms.ListBox()
         Me.btnSelectAll = New Wildgrape.Aqua.Controls.Button()
@@ -41,7 +41,7 @@ Partial Class CategorySelectForm
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.lstCondition1)
+        Me.GroupBox1.Controls.Add(Me.lstCategories)
         Me.GroupBox1.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(180, 270)
@@ -49,12 +49,12 @@ Partial Class CategorySelectForm
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Categories"
         '
-        'lstCondition1
+        'lstCategories
         '
-        Me.lstCondition1.Location = New System.Drawing.Point(8, 20)
-        Me.lstCondition1.Name = "lstCondition1"
-        Me.lstCondition1.Size = New System.Drawing.Size(164, 238)
-        Me.lstCondition1.TabIndex = 0
+        Me.lstCategories.Location = New System.Drawing.Point(8, 20)
+        Me.lstCategories.Name = "lstCategories"
+        Me.lstCategories.Size = New System.Drawing.Size(164, 238)
+        Me.lstCategories.TabIndex = 0
         '
         'GroupBox2
         '
@@ -200,7 +200,7 @@ Partial Class CategorySelectForm
     Private btnDowField As Wildgrape.Aqua.Controls.Button
     Private lstField As System.Windows.Forms.ListBox
     Private lstOutputField As System.Windows.Forms.ListBox
-    Private lstCondition1 As System.Windows.Forms.ListBox
+    Private lstCategories As System.Windows.Forms.ListBox
     Friend WithEvents btnSelectAll As Wildgrape.Aqua.Controls.Button
     Friend WithEvents btnDeSelectAll As Wildgrape.Aqua.Controls.Button
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList

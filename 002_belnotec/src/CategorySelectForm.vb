@@ -58,23 +58,23 @@ Partial Public NotInheritable Class CategorySelectForm
         Me.m_dsCategory.Tables(0).BeginLoadData()
         Me.Budget.pDaCategoryManage.Fill(Me.m_dsCategory.Tables(0))
         Me.m_dsCategory.Tables(0).EndLoadData()
-        Me.lstCondition1.DataSource = Me.m_dsCategory.Tables(0).DefaultView
-        Me.lstCondition1.DisplayMember = Me.lstOutputField.DisplayMember
-        Me.lstCondition1.ValueMember = Utilities.COLNAME_CATEGORY_ID
+        Me.lstCategories.DataSource = Me.m_dsCategory.Tables(0).DefaultView
+        Me.lstCategories.DisplayMember = Me.lstOutputField.DisplayMember
+        Me.lstCategories.ValueMember = Utilities.COLNAME_CATEGORY_ID
         ' The budget items are added unbound, so selecting several does not move a binding position.
         For Each item As DataRowView In Me.m_dsBudgetItem.Tables(0).DefaultView
             Me.lstField.Items.Add(item)
         Next
         Me.lstField.DisplayMember = CType(Me.m_dsBudgetItem, dsBudgetItem).GetBudgetItemTable().ShortDescriptionColumn.ColumnName
-        AddHandler Me.lstCondition1.SelectedIndexChanged, AddressOf RefreshCategories
+        AddHandler Me.lstCategories.SelectedIndexChanged, AddressOf RefreshCategories
         AddHandler Me.lstField.SelectedIndexChanged, AddressOf BudgetItemSelectionChanged
     End Sub
 
     ' Shows the selected category's control rows and selects the budget items that belong to it.
     Private Sub RefreshCategories(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.lstCondition1.SelectedValue Is Nothing Then Return
+        If Me.lstCategories.SelectedValue Is Nothing Then Return
         Me.m_Loading = True
-        Dim categoryId As Integer = CInt(Me.lstCondition1.SelectedValue)
+        Dim categoryId As Integer = CInt(Me.lstCategories.SelectedValue)
         Me.m_dsControl.Tables(0).DefaultView.RowFilter = Utilities.COLNAME_CATEGORY_ID & " = " & categoryId
         For i As Integer = 0 To Me.lstField.Items.Count - 1
             Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
@@ -86,7 +86,7 @@ Partial Public NotInheritable Class CategorySelectForm
     ' A selected budget item is put in the selected category; one taken out of the selection loses it.
     Private Sub BudgetItemSelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Loading Then Return
-        Dim categoryId As Integer = CInt(Me.lstCondition1.SelectedValue)
+        Dim categoryId As Integer = CInt(Me.lstCategories.SelectedValue)
         For i As Integer = 0 To Me.lstField.Items.Count - 1
             Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
             If Me.lstField.GetSelected(i) Then
