@@ -1,9 +1,9 @@
 Public Class BudgetCalc
-    Public Shared Function GetBudgetAmountToDate(ByVal LID As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal IPT As VistaDB.VistaDBTypes.VistaDBInt32, ByVal IA As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal INF As VistaDB.VistaDBTypes.VistaDBInt32, ByVal ACT As VistaDB.VistaDBTypes.VistaDBBoolean, ByVal AR As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal PP As VistaDB.VistaDBTypes.VistaDBInt32, ByVal PM As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal RC As VistaDB.VistaDBTypes.VistaDBBoolean) As VistaDB.VistaDBTypes.VistaDBDecimal
+    Public Shared Function GetBudgetAmountToDate(ByVal LastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentPeriodType As VistaDB.VistaDBTypes.VistaDBInt32, ByVal InstalmentAmount As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal InstalmentFrequency As VistaDB.VistaDBTypes.VistaDBInt32, ByVal Active As VistaDB.VistaDBTypes.VistaDBBoolean, ByVal AmountRequired As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal PayPeriod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal recurs As VistaDB.VistaDBTypes.VistaDBBoolean) As VistaDB.VistaDBTypes.VistaDBDecimal
         ' Now() carries the time of day. DateDiff in days ignores it, but the Date.Compare checks
         ' in CalcIsCurrent and CalcLastMileStone do not. The test overloads take a fixed date
         ' instead.
-        Return SingleBudgetAmountToDate(LID, IPT, IA, INF, ACT, AR, PP, PM, RC, Now())
+        Return SingleBudgetAmountToDate(LastInstalmentDate, InstalmentPeriodType, InstalmentAmount, InstalmentFrequency, Active, AmountRequired, PayPeriod, PayMilestone, recurs, Now())
     End Function
     Public Shared Function GetBudgetAmountToDatetest(ByVal LastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentPeriodType As VistaDB.VistaDBTypes.VistaDBInt32, ByVal InstalmentAmount As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal InstalmentFrequency As VistaDB.VistaDBTypes.VistaDBInt32, ByVal Active As VistaDB.VistaDBTypes.VistaDBBoolean, ByVal AmountRequired As VistaDB.VistaDBTypes.VistaDBDecimal, ByVal PayPeriod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal recurs As Boolean, ByVal todaydate As Date) As VistaDB.VistaDBTypes.VistaDBDecimal
         Return SingleBudgetAmountToDate(LastInstalmentDate, InstalmentPeriodType, InstalmentAmount, InstalmentFrequency, Active, AmountRequired, PayPeriod, PayMilestone, New VistaDB.VistaDBTypes.VistaDBBoolean(recurs), todaydate)
@@ -197,9 +197,9 @@ Public Class BudgetCalc
     ''' Returns the pay date found when it equals milestonedate, otherwise the one a pay period
     ''' after it.
     ''' </summary>
-    Private Shared Function CalcAgedPayMilestone(ByVal payperiod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayMilestonepayminstone As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
+    Private Shared Function CalcAgedPayMilestone(ByVal payperiod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
         Dim localpaymilestone As VistaDB.VistaDBTypes.VistaDBDateTime
-        localpaymilestone = GetLastMileStonetest(PayMilestonepayminstone, payperiod.Value * 7, milestonedate.Value, 4)
+        localpaymilestone = GetLastMileStonetest(PayMilestone, payperiod.Value * 7, milestonedate.Value, 4)
         If localpaymilestone.Value = milestonedate.Value Then
             Return localpaymilestone
         Else
@@ -218,20 +218,20 @@ Public Class BudgetCalc
     End Function
     ''' <summary>
     ''' Counts pay dates from the first one on or after lastinstalmentdate to the last one on or
-    ''' before nextinstalmentdate, both ends included. The parameter named todaydate receives the
-    ''' pay milestone at both call sites. Example with a 14-day period: pay dates 42 days apart give
+    ''' before nextinstalmentdate, both ends included, on the pay date grid through PayMilestone.
+    ''' Example with a 14-day period: pay dates 42 days apart give
     ''' 42 / 14 + 1 = 4. When no pay date falls between the two dates, the count can come out as 0.
     ''' </summary>
-    Private Shared Function InstalmentCount(ByVal PayPeriod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal todaydate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal lastinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal nextinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime) As Integer
-        Dim localnextinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime
-        Dim localagedownstreampaydate As VistaDB.VistaDBTypes.VistaDBDateTime
+    Private Shared Function InstalmentCount(ByVal PayPeriod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal lastinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal nextinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime) As Integer
+        Dim firstpaydate As VistaDB.VistaDBTypes.VistaDBDateTime
+        Dim lastpaydate As VistaDB.VistaDBTypes.VistaDBDateTime
         Dim icount As Integer
-        localnextinstalmentdate = CalcAgedPayMilestone(PayPeriod, lastinstalmentdate, todaydate)
-        localagedownstreampaydate = GetAgedPayMilestone(PayPeriod, nextinstalmentdate, todaydate)
+        firstpaydate = CalcAgedPayMilestone(PayPeriod, lastinstalmentdate, PayMilestone)
+        lastpaydate = GetAgedPayMilestone(PayPeriod, nextinstalmentdate, PayMilestone)
         ' Both dates are stepped from the same pay milestone in whole pay periods, so the quotient
         ' is a whole number before it is stored as an Integer.
-        icount = DateDiff(DateInterval.Day, localnextinstalmentdate.Value, localagedownstreampaydate.Value) / (PayPeriod.Value * 7)
-        If localnextinstalmentdate.Value = localagedownstreampaydate.Value Then
+        icount = DateDiff(DateInterval.Day, firstpaydate.Value, lastpaydate.Value) / (PayPeriod.Value * 7)
+        If firstpaydate.Value = lastpaydate.Value Then
             icount = 1
         Else
             icount += 1
