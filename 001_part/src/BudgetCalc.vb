@@ -22,8 +22,7 @@ Public Class BudgetCalc
             Dim singleinstalmentamount As VistaDB.VistaDBTypes.VistaDBDecimal = GetSinglePaymenttest(LastInstalmentDate, InstalmentPeriodType, InstalmentAmount, InstalmentFrequency, Active, AmountRequired, PayPeriod, PayMilestone, recurs, New VistaDB.VistaDBTypes.VistaDBDateTime(todaydate))
             ' Recurring bills are always current; a one-off bill that is no longer current yields
             ' 0.
-            Dim currnet As Boolean = isCurrent(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value, recurs.Value)
-            If Not currnet Then
+            If Not isCurrent(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value, recurs.Value) Then
                 Return New VistaDB.VistaDBTypes.VistaDBDecimal(0)
             End If
             LastInstalmentDate = GetLastMileStone(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value)
@@ -69,8 +68,7 @@ Public Class BudgetCalc
                 Return InstalmentAmount
             End If
 
-            Dim currnet As Boolean = isCurrent(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value, recurs.Value)
-            If Not currnet Then
+            If Not isCurrent(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value, recurs.Value) Then
                 Return New VistaDB.VistaDBTypes.VistaDBDecimal(0)
             End If
             LastInstalmentDate = GetLastMileStone(LastInstalmentDate, InstalmentFrequency.Value, todaydate, InstalmentPeriodType.Value)
@@ -80,8 +78,7 @@ Public Class BudgetCalc
             End If
             ' The count runs from the moved last milestone to the next instalment, so the
             ' instalment amount is spread over the pay dates before it falls due.
-            Dim nexinstalmentdate As Date = GetNextMileStone(LastInstalmentDate, InstalmentFrequency.Value, InstalmentPeriodType.Value).Value
-            Dim icount As Integer = InstalmentCount(PayPeriod, PayMilestone, LastInstalmentDate, New VistaDB.VistaDBTypes.VistaDBDateTime(nexinstalmentdate))
+            Dim icount As Integer = InstalmentCount(PayPeriod, PayMilestone, LastInstalmentDate, GetNextMileStone(LastInstalmentDate, InstalmentFrequency.Value, InstalmentPeriodType.Value))
             Dim val As VistaDB.VistaDBTypes.VistaDBDecimal
             Try
                 ' A zero count, or a quotient the decimal type cannot hold, lands in the Catch and
@@ -107,31 +104,23 @@ Public Class BudgetCalc
         ' A one-off bill stays current only while today is strictly before its last instalment
         ' plus one frequency. With 3 months from 1 Mar, 1 Jun itself is no longer current.
         Dim currentupto As Date = IntervalDateAdd(Interval.Convert(ptype), InstalmentFrequency, suppliedLastInstalmentDate.Value)
-        Dim i As Integer = Date.Compare(todaydate, currentupto)
-        If i < 0 Then
+        If Date.Compare(todaydate, currentupto) < 0 Then
             Return True
         End If
         Return False
     End Function
     Public Shared Function IntervalDateAdd(ByVal InstalmentType As DateInterval, ByVal val As Integer, ByVal dt As Date) As Date
-        Dim suppdate As Date
-        suppdate = DateAdd(InstalmentType, val, dt)
-        Return suppdate
+        Return DateAdd(InstalmentType, val, dt)
     End Function
     Public Shared Function GetLastDayofMonth(ByVal datetocheck As Date) As Integer
         ' One day before the first of the next month gives, for example, 30 for any date in April.
-        Dim i As Integer = Day(DateAdd(DateInterval.Day, -1, DateSerial(Year(DateAdd(DateInterval.Month, 1, datetocheck)), Month(DateAdd(DateInterval.Month, 1, datetocheck)), 1)))
-        Return i
+        Return Day(DateAdd(DateInterval.Day, -1, DateSerial(Year(DateAdd(DateInterval.Month, 1, datetocheck)), Month(DateAdd(DateInterval.Month, 1, datetocheck)), 1)))
     End Function
     Public Shared Function GetLastMileStone(ByVal suppliedLastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentFrequency As Integer, ByVal todaydate As Date, ByVal ptype As Integer) As VistaDB.VistaDBTypes.VistaDBDateTime
-        Dim retval As VistaDB.VistaDBTypes.VistaDBDateTime
-        retval = CalcLastMileStone(suppliedLastInstalmentDate, InstalmentFrequency, todaydate, ptype)
-        Return retval
+        Return CalcLastMileStone(suppliedLastInstalmentDate, InstalmentFrequency, todaydate, ptype)
     End Function
     Public Shared Function GetLastMileStonetest(ByVal suppliedLastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentFrequency As Integer, ByVal todaydate As Date, ByVal ptype As Integer) As VistaDB.VistaDBTypes.VistaDBDateTime
-        Dim retval As VistaDB.VistaDBTypes.VistaDBDateTime
-        retval = CalcLastMileStone(suppliedLastInstalmentDate, InstalmentFrequency, todaydate, ptype)
-        Return retval
+        Return CalcLastMileStone(suppliedLastInstalmentDate, InstalmentFrequency, todaydate, ptype)
     End Function
     ''' <summary>
     ''' On its main path this returns the latest date on the grid of whole frequencies through
@@ -142,10 +131,9 @@ Public Class BudgetCalc
     ''' </summary>
     Private Shared Function CalcLastMileStone(ByVal suppliedLastInstalmentDate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentFrequency As Integer, ByVal todaydate As Date, ByVal ptype As Integer) As VistaDB.VistaDBTypes.VistaDBDateTime
         'looks for the interval that most immediately precedes the supplied date.
-        Dim frequency As Double = DateDiff(Interval.Convert(ptype), suppliedLastInstalmentDate.Value, todaydate) / InstalmentFrequency
         ' CType rounds to the nearest integer, with ties going to even, so 4.93 becomes 5 and 2.5
         ' becomes 2.
-        Dim i As Integer = CType(frequency, Integer)
+        Dim i As Integer = CType(DateDiff(Interval.Convert(ptype), suppliedLastInstalmentDate.Value, todaydate) / InstalmentFrequency, Integer)
         'subtract the amount from the last mile stone date that takes the date as close as possible and then in increments of the frequency towards previous to the supplied date
         Dim subtractiontodate As Date
         If i >= 0 And i < 2 Then
@@ -159,7 +147,7 @@ Public Class BudgetCalc
         ElseIf Date.Compare(subtractiontodate, todaydate) < 0 Then
             Dim ipd As Integer = DateDiff(Interval.Convert(ptype), subtractiontodate, todaydate)
             If ipd >= InstalmentFrequency Then
-                ipd = CType(Math.Truncate(CType(ipd / InstalmentFrequency, Double)), Integer)
+                ipd = CType(Math.Truncate(ipd / InstalmentFrequency), Integer)
                 Dim advanceadddate As VistaDB.VistaDBTypes.VistaDBDateTime = New VistaDB.VistaDBTypes.VistaDBDateTime(DateAdd(Interval.Convert(ptype), ipd * InstalmentFrequency, subtractiontodate))
                 ' DateDiff in months counts calendar boundaries, so the forward step can
                 ' overshoot. A start of 20 Jan and today of 10 Mar give 2 months and 20 Mar, which
@@ -183,9 +171,7 @@ Public Class BudgetCalc
         Return CalcNextMileStone(lastinstalmentdate, InstalmentFrequency, ptype)
     End Function
     Private Shared Function CalcNextMileStone(ByVal lastinstalmentdate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal InstalmentFrequency As Integer, ByVal ptype As Integer) As VistaDB.VistaDBTypes.VistaDBDateTime
-        Dim nextinstalmentdate As DateTime
-        nextinstalmentdate = IntervalDateAdd(Interval.Convert(ptype), InstalmentFrequency, lastinstalmentdate.Value)
-        Return New VistaDB.VistaDBTypes.VistaDBDateTime(nextinstalmentdate)
+        Return New VistaDB.VistaDBTypes.VistaDBDateTime(IntervalDateAdd(Interval.Convert(ptype), InstalmentFrequency, lastinstalmentdate.Value))
     End Function
     Public Shared Function GetAgedPayMilestone(ByVal payperiod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
         ' Code 4 selects days in Interval.Convert, so the pay milestone moves in PayPeriod * 7-day
@@ -243,7 +229,7 @@ Public Class BudgetCalc
     ''' and parses that part back in the same culture.
     ''' </summary>
     Public Shared Function DateOnly(ByVal datim As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
-        Dim datetocreate As DateTime = CDate(datim.Value)
+        Dim datetocreate As DateTime = datim.Value
         Dim tempString As String = datetocreate.ToString()
         tempString = Mid(tempString, 1, InStr(tempString, " ") - 1)
         datetocreate = CType(tempString, DateTime)
@@ -282,7 +268,7 @@ Public Class Interval
     End Property
     Public Shared ReadOnly Property Convert(ByVal intervalcode As VistaDB.VistaDBTypes.VistaDBInt32) As DateInterval
         Get
-            Select Case CInt(intervalcode.Value)
+            Select Case intervalcode.Value
                 Case 4
                     Return DateInterval.Day
                 Case 2
