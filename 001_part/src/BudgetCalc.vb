@@ -174,9 +174,9 @@ Public Class BudgetCalc
         Return New VistaDB.VistaDBTypes.VistaDBDateTime(IntervalDateAdd(Interval.Convert(ptype), InstalmentFrequency, lastinstalmentdate.Value))
     End Function
     Public Shared Function GetAgedPayMilestone(ByVal payperiod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
-        ' Code 4 selects days in Interval.Convert, so the pay milestone moves in PayPeriod * 7-day
-        ' steps towards the latest pay date not after milestonedate.
-        Return GetLastMileStonetest(PayMilestone, payperiod.Value * 7, milestonedate.Value, 4)
+        ' The period type DateInterval.Day moves the pay milestone in PayPeriod * 7-day steps
+        ' towards the latest pay date not after milestonedate.
+        Return GetLastMileStonetest(PayMilestone, payperiod.Value * 7, milestonedate.Value, DateInterval.Day)
     End Function
 
     ''' <summary>
@@ -185,11 +185,11 @@ Public Class BudgetCalc
     ''' </summary>
     Private Shared Function CalcAgedPayMilestone(ByVal payperiod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayMilestone As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBDateTime
         Dim localpaymilestone As VistaDB.VistaDBTypes.VistaDBDateTime
-        localpaymilestone = GetLastMileStonetest(PayMilestone, payperiod.Value * 7, milestonedate.Value, 4)
+        localpaymilestone = GetLastMileStonetest(PayMilestone, payperiod.Value * 7, milestonedate.Value, DateInterval.Day)
         If localpaymilestone.Value = milestonedate.Value Then
             Return localpaymilestone
         Else
-            Return GetNextMileStonetest(localpaymilestone, payperiod.Value * 7, 4)
+            Return GetNextMileStonetest(localpaymilestone, payperiod.Value * 7, DateInterval.Day)
         End If
     End Function
     Public Shared Function dateIsPayDate(ByVal datetocheck As VistaDB.VistaDBTypes.VistaDBDateTime, ByVal PayPeriod As VistaDB.VistaDBTypes.VistaDBInt32, ByVal milestonedate As VistaDB.VistaDBTypes.VistaDBDateTime) As VistaDB.VistaDBTypes.VistaDBBoolean
@@ -238,14 +238,15 @@ Public Class BudgetCalc
 End Class
 Public Class Interval
     ''' <summary>
-    ''' Code 4 is days, code 2 is months, and every other value maps to years.
+    ''' The codes are DateInterval values: 4 (Day) is days, 2 (Month) is months, and every other
+    ''' value maps to years.
     ''' </summary>
     Public Shared ReadOnly Property Convert(ByVal intervalcode As Integer) As DateInterval
         Get
             Select Case intervalcode
-                Case 4
+                Case DateInterval.Day
                     Return DateInterval.Day
-                Case 2
+                Case DateInterval.Month
                     Return DateInterval.Month
                 Case Else
                     Return DateInterval.Year
@@ -259,9 +260,9 @@ Public Class Interval
         Get
             Select Case intervalcode
                 Case DateInterval.Day
-                    Return 4
+                    Return DateInterval.Day
                 Case DateInterval.Month
-                    Return 2
+                    Return DateInterval.Month
             End Select
             Return Nothing
         End Get
@@ -269,9 +270,9 @@ Public Class Interval
     Public Shared ReadOnly Property Convert(ByVal intervalcode As VistaDB.VistaDBTypes.VistaDBInt32) As DateInterval
         Get
             Select Case intervalcode.Value
-                Case 4
+                Case DateInterval.Day
                     Return DateInterval.Day
-                Case 2
+                Case DateInterval.Month
                     Return DateInterval.Month
                 Case Else
                     Return DateInterval.Year
