@@ -5,7 +5,7 @@ Partial Public NotInheritable Class CategorySelectForm
     Private m_dsBudgetItem As System.Data.DataSet = Nothing
     Private m_dsCategory As System.Data.DataSet = Nothing
     Private m_dsControl As System.Data.DataSet = Nothing
-    Private m_MessageDialog As Callout
+    Private m_Callout As Callout
     Private m_BudgetItemSelect As String = String.Empty
     Private m_Loading As Boolean = True
 
