@@ -23,11 +23,11 @@ Partial Class CategorySelectForm
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.lstCategories = New System.Windows.Forms.ListBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
-        Me.lstField = New System.Windows.Forms.ListBox()
+        Me.lstBudgetItems = New System.Windows.Forms.ListBox()
         Me.btnSelectAll = New Wildgrape.Aqua.Controls.Button()
         Me.btnDeSelectAll = New Wildgrape.Aqua.Controls.Button()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
-        Me.lstOutputField = New System.Windows.Forms.ListBox()
+        Me.lstCategoryItems = New System.Windows.Forms.ListBox()
         Me.btnAddField = New Wildgrape.Aqua.Controls.Button()
         Me.btnUpField = New Wildgrape.Aqua.Controls.Button()
         Me.btnDowField = New Wildgrape.Aqua.Controls.Button()
@@ -58,7 +58,7 @@ Partial Class CategorySelectForm
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.lstField)
+        Me.GroupBox2.Controls.Add(Me.lstBudgetItems)
         Me.GroupBox2.Controls.Add(Me.btnSelectAll)
         Me.GroupBox2.Controls.Add(Me.btnDeSelectAll)
         Me.GroupBox2.Location = New System.Drawing.Point(196, 8)
@@ -68,13 +68,13 @@ Partial Class CategorySelectForm
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Budget Items"
         '
-        'lstField
+        'lstBudgetItems
         '
-        Me.lstField.Location = New System.Drawing.Point(8, 20)
-        Me.lstField.Name = "lstField"
-        Me.lstField.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
-        Me.lstField.Size = New System.Drawing.Size(184, 199)
-        Me.lstField.TabIndex = 0
+        Me.lstBudgetItems.Location = New System.Drawing.Point(8, 20)
+        Me.lstBudgetItems.Name = "lstBudgetItems"
+        Me.lstBudgetItems.SelectionMode = System.Windows.Forms.SelectionMode.MultiExtended
+        Me.lstBudgetItems.Size = New System.Drawing.Size(184, 199)
+        Me.lstBudgetItems.TabIndex = 0
         '
         'btnSelectAll
         '
@@ -96,7 +96,7 @@ Partial Class CategorySelectForm
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.lstOutputField)
+        Me.GroupBox3.Controls.Add(Me.lstCategoryItems)
         Me.GroupBox3.Controls.Add(Me.btnAddField)
         Me.GroupBox3.Controls.Add(Me.btnUpField)
         Me.GroupBox3.Controls.Add(Me.btnDowField)
@@ -107,12 +107,12 @@ Partial Class CategorySelectForm
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Saved in Category"
         '
-        'lstOutputField
+        'lstCategoryItems
         '
-        Me.lstOutputField.Location = New System.Drawing.Point(8, 20)
-        Me.lstOutputField.Name = "lstOutputField"
-        Me.lstOutputField.Size = New System.Drawing.Size(172, 199)
-        Me.lstOutputField.TabIndex = 0
+        Me.lstCategoryItems.Location = New System.Drawing.Point(8, 20)
+        Me.lstCategoryItems.Name = "lstCategoryItems"
+        Me.lstCategoryItems.Size = New System.Drawing.Size(172, 199)
+        Me.lstCategoryItems.TabIndex = 0
         '
         'btnAddField
         '
@@ -198,8 +198,8 @@ Partial Class CategorySelectForm
     Private btnAddField As Wildgrape.Aqua.Controls.Button
     Private btnUpField As Wildgrape.Aqua.Controls.Button
     Private btnDowField As Wildgrape.Aqua.Controls.Button
-    Private lstField As System.Windows.Forms.ListBox
-    Private lstOutputField As System.Windows.Forms.ListBox
+    Private lstBudgetItems As System.Windows.Forms.ListBox
+    Private lstCategoryItems As System.Windows.Forms.ListBox
     Private lstCategories As System.Windows.Forms.ListBox
     Friend WithEvents btnSelectAll As Wildgrape.Aqua.Controls.Button
     Friend WithEvents btnDeSelectAll As Wildgrape.Aqua.Controls.Button

@@ -39,9 +39,9 @@ Partial Public NotInheritable Class CategorySelectForm
         ' still holds every fetched row.
         Me.m_dsBudgetItem.Tables(0).DefaultView.RowFilter = StringResources.LookupString(-1892274577) & CStr(Me.Budget.m_userid) & StringResources.LookupString(-1892278922)
 
-        Me.lstOutputField.DataSource = Me.m_dsControl.Tables(0).DefaultView
-        Me.lstOutputField.DisplayMember = StringResources.LookupString(-1892278161)
-        Me.lstOutputField.ValueMember = StringResources.LookupString(-1892284716)
+        Me.lstCategoryItems.DataSource = Me.m_dsControl.Tables(0).DefaultView
+        Me.lstCategoryItems.DisplayMember = StringResources.LookupString(-1892278161)
+        Me.lstCategoryItems.ValueMember = StringResources.LookupString(-1892284716)
 
         Me.m_dsCategory = Me.Budget.pDsCategoryManage1.Clone()
         Me.m_dsCategory.Tables(0).DefaultView.RowFilter = StringResources.LookupString(-1892274577) & CStr(Me.Budget.m_userid)
@@ -53,21 +53,21 @@ Partial Public NotInheritable Class CategorySelectForm
     End Sub
 
     ' Fills the user's categories through the owner's category adapter and binds both lists; the
-    ' category list shows the same column as the control list.
+    ' category list shows the same column as the category items list.
     Private Sub LoadCategories()
         Me.m_dsCategory.Tables(0).BeginLoadData()
         Me.Budget.pDaCategoryManage.Fill(Me.m_dsCategory.Tables(0))
         Me.m_dsCategory.Tables(0).EndLoadData()
         Me.lstCategories.DataSource = Me.m_dsCategory.Tables(0).DefaultView
-        Me.lstCategories.DisplayMember = Me.lstOutputField.DisplayMember
+        Me.lstCategories.DisplayMember = Me.lstCategoryItems.DisplayMember
         Me.lstCategories.ValueMember = Utilities.COLNAME_CATEGORY_ID
         ' The budget items are added unbound, so selecting several does not move a binding position.
         For Each item As DataRowView In Me.m_dsBudgetItem.Tables(0).DefaultView
-            Me.lstField.Items.Add(item)
+            Me.lstBudgetItems.Items.Add(item)
         Next
-        Me.lstField.DisplayMember = CType(Me.m_dsBudgetItem, dsBudgetItem).GetBudgetItemTable().ShortDescriptionColumn.ColumnName
+        Me.lstBudgetItems.DisplayMember = CType(Me.m_dsBudgetItem, dsBudgetItem).GetBudgetItemTable().ShortDescriptionColumn.ColumnName
         AddHandler Me.lstCategories.SelectedIndexChanged, AddressOf RefreshCategories
-        AddHandler Me.lstField.SelectedIndexChanged, AddressOf BudgetItemSelectionChanged
+        AddHandler Me.lstBudgetItems.SelectedIndexChanged, AddressOf BudgetItemSelectionChanged
     End Sub
 
     ' Shows the selected category's control rows and selects the budget items that belong to it.
@@ -76,9 +76,9 @@ Partial Public NotInheritable Class CategorySelectForm
         Me.m_Loading = True
         Dim categoryId As Integer = CInt(Me.lstCategories.SelectedValue)
         Me.m_dsControl.Tables(0).DefaultView.RowFilter = Utilities.COLNAME_CATEGORY_ID & " = " & categoryId
-        For i As Integer = 0 To Me.lstField.Items.Count - 1
-            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
-            Me.lstField.SetSelected(i, Not item.IsCategoryNull() AndAlso item.Category = categoryId)
+        For i As Integer = 0 To Me.lstBudgetItems.Items.Count - 1
+            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstBudgetItems.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
+            Me.lstBudgetItems.SetSelected(i, Not item.IsCategoryNull() AndAlso item.Category = categoryId)
         Next
         Me.m_Loading = False
     End Sub
@@ -87,9 +87,9 @@ Partial Public NotInheritable Class CategorySelectForm
     Private Sub BudgetItemSelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Me.m_Loading Then Return
         Dim categoryId As Integer = CInt(Me.lstCategories.SelectedValue)
-        For i As Integer = 0 To Me.lstField.Items.Count - 1
-            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstField.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
-            If Me.lstField.GetSelected(i) Then
+        For i As Integer = 0 To Me.lstBudgetItems.Items.Count - 1
+            Dim item As dsBudgetItem.BudgetItemRow = CType(CType(Me.lstBudgetItems.Items(i), DataRowView).Row, dsBudgetItem.BudgetItemRow)
+            If Me.lstBudgetItems.GetSelected(i) Then
                 If item.IsCategoryNull() OrElse item.Category <> categoryId Then item.Category = categoryId
             ElseIf Not item.IsCategoryNull() AndAlso item.Category = categoryId Then
                 item.SetCategoryNull()
@@ -98,8 +98,8 @@ Partial Public NotInheritable Class CategorySelectForm
     End Sub
 
     Private Sub SelectAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectAll.Click, btnDeSelectAll.Click
-        For i As Integer = 0 To Me.lstField.Items.Count - 1
-            Me.lstField.SetSelected(i, sender Is Me.btnSelectAll)
+        For i As Integer = 0 To Me.lstBudgetItems.Items.Count - 1
+            Me.lstBudgetItems.SetSelected(i, sender Is Me.btnSelectAll)
         Next
     End Sub
 
